@@ -1,0 +1,23 @@
+namespace MultiTrim.My {
+    using System.Runtime.CompilerServices;
+    using System.Configuration;
+    using System.Diagnostics;
+
+
+    [global::System.ComponentModel.EditorBrowsableAttribute(global::System.ComponentModel.EditorBrowsableState.Advanced), 
+     global::System.CodeDom.Compiler.GeneratedCodeAttribute("Microsoft.VisualStudio.Editors.SettingsDesigner.SettingsSingleFileGenerator" +
+        "", "8.0.0.0")]
+    internal sealed class MySettings : System.Configuration.ApplicationSettingsBase {
+        private static MySettings defaultInstance = ((MySettings)(global::System.Configuration.ApplicationSettingsBase.Synchronized(new MySettings())));
+
+        [DebuggerNonUserCode()]
+        public MySettings() {
+        }
+        
+        public static MySettings Default {
+            get {
+                return defaultInstance;
+            }
+        }
+    }
+}
