@@ -813,14 +813,14 @@ Public Class Form1
                         ToolBar1.Items(1).Enabled = False
                         NotifyIcon1.Text = cadenas(39)
                         ' TEMP is emptied before each copy because File.Copy without overwrite
-                        ' throws when ROMN{i}.NDS already exists. CreateDirectory is repeated in
+                        ' throws when ROMN{i}.nds already exists. CreateDirectory is repeated in
                         ' case TEMP is missing, and it does nothing when TEMP exists.
                         Call delinit()
                         Directory.CreateDirectory(Application.StartupPath & "\TEMP")
                         NotifyIcon1.Text = cadenas(40)
                         ' MultiTrim works on a copy under TEMP named by the row index, so the
-                        ' source ROM is never handed to it. Row 0 becomes TEMP\ROMN0.NDS.
-                        File.Copy(dgrid.Item(1, i).Value, Application.StartupPath & "\TEMP\ROMN" & i & ".NDS")
+                        ' source ROM is never handed to it. Row 0 becomes TEMP\ROMN0.nds.
+                        File.Copy(dgrid.Item(1, i).Value, Application.StartupPath & "\TEMP\ROMN" & i & ".nds")
                         Dim fremio As Process = New Process
                         NotifyIcon1.Text = cadenas(41) & " " & i + 1 & " " & cadenas(42) & " " & dgrid.Rows.Count
                         ' The program is started by its bare name. detector has already checked at
@@ -828,15 +828,14 @@ Public Class Form1
                         fremio.StartInfo.FileName = "MultiTrim"
                         ' The path is wrapped in quotes so a startup folder containing spaces
                         ' arrives as one argument.
-                        fremio.StartInfo.Arguments = """" & Application.StartupPath & "\TEMP\ROMN" & i & ".NDS" & """"
+                        fremio.StartInfo.Arguments = """" & Application.StartupPath & "\TEMP\ROMN" & i & ".nds" & """"
                         fremio.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                         ' WaitForExit blocks the UI thread until MultiTrim ends, so rows are
                         ' processed strictly one after another.
                         fremio.Start()
                         fremio.WaitForExit()
                         ' Success is judged only by the file ROMN{i}.nds.trimmed sitting beside
-                        ' the copy. Windows file names ignore case, so it does not matter that the
-                        ' copy was named with .NDS.
+                        ' the copy.
                         If File.Exists(Application.StartupPath & "\TEMP\ROMN" & i & ".nds.trimmed") Then
                             Dim editor As RegistryKey
                             Dim lol1 As String
@@ -845,7 +844,7 @@ Public Class Form1
                             Dim Cadena, Caden As String
                             Dim Han, Hen As Integer
                             Caden = dgrid.Item(1, i).Value
-                            Han = Caden.LastIndexOfAny("\")
+                            Han = Caden.LastIndexOfAny("\/")
                             Cadena = Caden.Remove(0, Han + 1)
                             Hen = Cadena.LastIndexOfAny(".")
                             Dim Cediste As RegistryKey
@@ -889,7 +888,7 @@ Public Class Form1
                             speso.Close()
 
                             Dim romspace1 As String = dgrid.Item(1, i).Value
-                            Dim hole1 As Integer = romspace1.LastIndexOfAny("\")
+                            Dim hole1 As Integer = romspace1.LastIndexOfAny("\/")
                             Dim rom As String = romspace1.Remove(0, hole1 + 1)
                             Dim hole As Integer = rom.LastIndexOfAny(".")
                             Dim espacior1 As RegistryKey
@@ -932,12 +931,14 @@ Public Class Form1
                                 iconomatic.paleta_colores()
                                 iconomatic.devuelve_tiles()
                                 mybitmap = iconomatic.devuelveme
-                                mybitmap.Save(b1, System.Drawing.Imaging.ImageFormat.Bmp)
+                                Dim icono As New FileStream(b1, FileMode.Create)
+                                mybitmap.Save(icono, System.Drawing.Imaging.ImageFormat.Bmp)
+                                icono.Close()
                             End If
                             ' The TEMP copy is deleted only after a successful trim. After a
                             ' failed trim it stays until delinit clears TEMP for the next row or
                             ' at the next start.
-                            File.Delete(Application.StartupPath & "\TEMP\ROMN" & i & ".NDS")
+                            File.Delete(Application.StartupPath & "\TEMP\ROMN" & i & ".nds")
                             If lol1 = "" Then
                                 Dim romextension As String = dgrid.Item(1, i).Value.ToString
                                 Dim devexpo As Integer = romextension.LastIndexOfAny(".")
@@ -1043,7 +1044,7 @@ Public Class Form1
                             ' rounded percent that picked the tray icon.
                             If bollonel = "1" Then
                                 Dim dirb As String = dgrid.Item(1, i).Value
-                                Dim devb As Integer = dirb.LastIndexOfAny("\")
+                                Dim devb As Integer = dirb.LastIndexOfAny("\/")
                                 Dim debb As String = dirb.Remove(0, devb + 1)
                                 NotifyIcon1.ShowBalloonTip(500, "NDS Rom Cleaner 2.0b", cadenas(43) & vbCrLf & debb & vbCrLf & vbCrLf & cadenas(44) & " " & porcien & "% (ROM " & i + 1 & " " & cadenas(42) & " " & dgrid.Rows.Count & ")", ToolTipIcon.Info)
                             Else
@@ -1055,7 +1056,7 @@ Public Class Form1
                             bollonel = bolloFate.GetValue("BalloonTip")
                             If bollonel = "1" Then
                                 Dim dirc As String = dgrid.Item(1, i).Value
-                                Dim devc As Integer = dirc.LastIndexOfAny("\")
+                                Dim devc As Integer = dirc.LastIndexOfAny("\/")
                                 Dim debc As String = dirc.Remove(0, devc + 1)
                                 NotifyIcon1.ShowBalloonTip(500, "NDS Rom Cleaner 2.0b", cadenas(45) & vbCrLf & debc, ToolTipIcon.Error)
                             Else

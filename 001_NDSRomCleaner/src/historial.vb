@@ -73,9 +73,9 @@ Public Class historial
                     Dim DondetaExtension As String
                     DondetaExtension = ListBox1.Items(f)
                     Dim lastbar As Integer
-                    ' The string converts to a one-character array, so this finds the last
-                    ' backslash of the full path.
-                    lastbar = DondetaExtension.LastIndexOfAny("\")
+                    ' The string converts to a character array, so this finds the last
+                    ' backslash or slash of the full path.
+                    lastbar = DondetaExtension.LastIndexOfAny("\/")
                     Dim oknombre As String
                     oknombre = DondetaExtension.Remove(0, lastbar + 1)
                     Dim da_ext As Integer

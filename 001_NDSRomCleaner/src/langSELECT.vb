@@ -13,7 +13,7 @@ Public Class langSELECT
         Dim puntos As Integer
         For x = 0 To ListBox1.Items.Count - 1
             Dim temp As String = ListBox1.Items(x)
-            barras = temp.LastIndexOfAny("\")
+            barras = temp.LastIndexOfAny("\/")
             temp = temp.Remove(0, barras + 1)
             puntos = temp.LastIndexOfAny(".")
             ' Drops the last dot and the three characters after it, so names should end like

@@ -44,7 +44,7 @@ static class Module1
                         int tdifsize = (int)Math.Round(omg1.Length / 1024.0 - omg.Length / 1024.0); // size of the difference between then original and trimmed file
                         Console.WriteLine("Trimmed Size     :  " + tnewsize.ToString() + " KBs");
                         Console.WriteLine("Space Trimmed    :  " + tdifsize.ToString() + " KBs");
-                        Console.WriteLine("Name of new file :  " + Args[loopcount].ToLower() + ".trimmed");
+                        Console.WriteLine("Name of new file :  " + Args[loopcount] + ".trimmed");
                     }
                     // gba
                     if (type == "GBA")
@@ -56,7 +56,7 @@ static class Module1
                         int tdifsize = (int)Math.Round(omg1.Length / 1024.0 - omg.Length / 1024.0); // size of the difference between then original and trimmed file
                         Console.WriteLine("Trimmed Size     :  " + tnewsize.ToString() + " KBs");
                         Console.WriteLine("Space Trimmed    :  " + tdifsize.ToString() + " KBs");
-                        Console.WriteLine("Name of new file :  " + Args[loopcount].ToLower() + ".trimmed");
+                        Console.WriteLine("Name of new file :  " + Args[loopcount] + ".trimmed");
                     }
                     // dsq
                     if (type == "DSQ")
@@ -68,7 +68,7 @@ static class Module1
                         int tdifsize = (int)Math.Round(omg1.Length / 1024.0 - omg.Length / 1024.0); // size of the difference between then original and trimmed file
                         Console.WriteLine("Trimmed Size     :  " + tnewsize.ToString() + " KBs");
                         Console.WriteLine("Space Trimmed    :  " + tdifsize.ToString() + " KBs");
-                        Console.WriteLine("Name of new file :  " + Args[loopcount].ToLower() + ".trimmed");
+                        Console.WriteLine("Name of new file :  " + Args[loopcount] + ".trimmed");
                     }
                 }
                 else
@@ -118,7 +118,7 @@ static class Module1
         trimmedrom.Close(); // cerramos [System.IO.BinaryReader trimmedrom]
         intFileContents = (byte[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(intFileContents, new byte[offsetend - 1 + 1]);
         // el anterior la guardamos con un largo igual al offset obtenido por [end_offset]
-        System.IO.BinaryWriter savedtrimmedrom = new System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz.ToLower().Replace(".nds", ".nds.trimmed")));
+        System.IO.BinaryWriter savedtrimmedrom = new System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz + ".trimmed"));
         savedtrimmedrom.BaseStream.Seek(0L, System.IO.SeekOrigin.Begin); // posicionamos en el primer lugar del archivo a guardar  
         savedtrimmedrom.Write(intFileContents); // guardamos ya trimmed , sin lo basura, todo en base a lo de [ rom_end_offset(string filez) ]
         savedtrimmedrom.BaseStream.Flush();
@@ -134,7 +134,7 @@ static class Module1
         trimmedrom.BaseStream.Flush();
         trimmedrom.Close();
         intFileContents = (byte[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(intFileContents, new byte[offsetend - 1 + 1]);
-        System.IO.BinaryWriter savedtrimmedrom = new System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz.ToLower().Replace(".gba", ".gba.trimmed")));
+        System.IO.BinaryWriter savedtrimmedrom = new System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz + ".trimmed"));
         savedtrimmedrom.BaseStream.Seek(0L, System.IO.SeekOrigin.Begin);
         savedtrimmedrom.Write(intFileContents);
         savedtrimmedrom.BaseStream.Flush();
@@ -150,7 +150,7 @@ static class Module1
         trimmedrom.BaseStream.Flush();
         trimmedrom.Close();
         intFileContents = (byte[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(intFileContents, new byte[offsetend - 1 + 1]);
-        System.IO.BinaryWriter savedtrimmedrom = new System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz.ToLower().Replace(".dsq", ".dsq.trimmed")));
+        System.IO.BinaryWriter savedtrimmedrom = new System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz + ".trimmed"));
         savedtrimmedrom.BaseStream.Seek(0L, System.IO.SeekOrigin.Begin);
         savedtrimmedrom.Write(intFileContents);
         savedtrimmedrom.BaseStream.Flush();
