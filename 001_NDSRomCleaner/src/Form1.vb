@@ -147,8 +147,9 @@ Public Class Form1
         Else
         End If
 
-        ' The value is read again so that a default written just above takes effect on this run.
-        esloven = esclav.GetValue("ShowSplash")
+        ' The value is read again through a key opened anew, so that a default written just above
+        ' takes effect on this run.
+        esloven = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True).GetValue("ShowSplash")
         If esloven = "1" Then
             ' The main form stays hidden while the splash dialog is open, because ShowDialog
             ' blocks until it closes.
@@ -727,10 +728,11 @@ Public Class Form1
                     dgrid.Rows.Clear()
                 Else
                     Dim i As Integer
-                    ' Removal runs from the last selected row backwards because SelectedRows
-                    ' shrinks as each row is removed.
-                    For i = dgrid.SelectedRows.Count - 1 To 0 Step -1
-                        dgrid.Rows.Remove(dgrid.SelectedRows(i))
+                    ' The selected rows are taken once, before any is removed: under Mono a
+                    ' removal moves the selection onto the rows that shift up.
+                    Dim seleccion As DataGridViewSelectedRowCollection = dgrid.SelectedRows
+                    For i = seleccion.Count - 1 To 0 Step -1
+                        dgrid.Rows.Remove(seleccion(i))
                     Next
                 End If
                 If dgrid.Rows.Count = 0 Then
