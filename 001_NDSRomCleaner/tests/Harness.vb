@@ -112,6 +112,11 @@ Public Class Harness
         Return principal
     End Function
 
+    ''' <summary>Raises a protected On... method of a control, as a click or key would.</summary>
+    Public Shared Sub Raise(ByVal control As Control, ByVal method As String, ByVal args As EventArgs)
+        control.GetType().GetMethod(method, BindingFlags.NonPublic Or BindingFlags.Instance, Nothing, {args.GetType()}, Nothing).Invoke(control, {args})
+    End Sub
+
     ''' <summary>Picks the given paths in a file dialog that the program is showing.</summary>
     Public Shared Sub Pick(ByVal dialog As FileDialog, ByVal ParamArray paths() As String)
         Dim campos As BindingFlags = BindingFlags.NonPublic Or BindingFlags.Instance
@@ -121,6 +126,10 @@ Public Class Harness
     End Sub
 
     Private Sub reloj_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles reloj.Tick
+        ' A window that is hidden again (the program may show it once more) is answered anew.
+        For Each f As Form In seen.Keys.Where(Function(v) Not v.Visible).ToList()
+            seen.Remove(f)
+        Next
         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
             If Not f.Visible Then Continue For
             If Not seen.ContainsKey(f) Then
@@ -128,6 +137,7 @@ Public Class Harness
                 Respond(f)
             ElseIf f.Modal AndAlso DateTime.Now - seen(f) > TimeSpan.FromSeconds(20) Then
                 Messages.Add("stuck window " & f.Name)
+                seen(f) = DateTime.MaxValue
                 f.Close()
             End If
         Next
