@@ -58,10 +58,10 @@ Public Class langSELECT
             Dim estilo As MsgBoxStyle
             estilo = MsgBoxStyle.Information
             mensagade = MsgBox(estringa, estilo, "NDS Rom Cleaner 2.0b")
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
-        Me.Dispose()
+        Me.Close()
     End Sub
 End Class

@@ -29,6 +29,7 @@ Public Class StartTests
                 Assert.Equal("1", firstLoad)
                 Assert.Equal({"Default"}, languages)
                 Assert.True(principal.Visible)
+                Assert.True(principal.Enabled)
                 Assert.Equal(Harness.Lang(23), principal.Button1.Text)
                 Dim esperado As New Dictionary(Of String, String) From {
                         {"FirstLoad", "0"}, {"Version", "2.0b"}, {"CurLang", "Default.inf"}, {"ExtractDir", salida},
