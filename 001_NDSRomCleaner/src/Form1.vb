@@ -562,6 +562,9 @@ Public Class Form1
         Try
             Dim historial1 As New historial
             historial1.ShowDialog()
+            ' Disposed at once: under Mono, finalizing a closed window that showed message boxes
+            ' ends the program.
+            historial1.Dispose()
         Catch ex As Exception
             Dim dirimag As String
             Dim loadstring As String
@@ -1359,6 +1362,9 @@ Public Class Form1
         Try
             Dim seguro As New rellen
             seguro.ShowDialog()
+            ' Disposed at once: under Mono, finalizing a closed window that showed message boxes
+            ' ends the program.
+            seguro.Dispose()
         Catch ex As Exception
             Dim dirimag As String
             Dim loadstring As String
@@ -1400,6 +1406,9 @@ Public Class Form1
         Try
             Dim historial1 As New historial
             historial1.ShowDialog()
+            ' Disposed at once: under Mono, finalizing a closed window that showed message boxes
+            ' ends the program.
+            historial1.Dispose()
         Catch ex As Exception
             Dim dirimag As String
             Dim loadstring As String

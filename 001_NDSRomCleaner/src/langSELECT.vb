@@ -58,10 +58,13 @@ Public Class langSELECT
             Dim estilo As MsgBoxStyle
             estilo = MsgBoxStyle.Information
             mensagade = MsgBox(estringa, estilo, "NDS Rom Cleaner 2.0b")
+            ' Closing before disposing ends ShowDialog so that Mono enables the main window again.
             Me.Close()
+            Me.Dispose()
         End If
     End Sub
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Me.Close()
+        Me.Dispose()
     End Sub
 End Class
