@@ -1,6 +1,6 @@
 Public Class WindowTests
     <Fact>
-    Public Sub EachHelpTopicShowsItsTextAndF1OpensHelp()
+    Public Sub EachHelpTopicShowsItsTextAndAHelpRequestOpensHelp()
         Harness.Run(
             Sub(h)
                 Dim principal As Form1 = h.Start()
