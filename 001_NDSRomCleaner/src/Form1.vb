@@ -466,6 +466,7 @@ Public Class Form1
             Me.AllowDrop = True
             Me.dgrid.AllowDrop = True
             Call detector()
+            If Me.IsDisposed Then Exit Sub
             Call mkdir()
             Call make_claves1()
             Call make_claves2()

@@ -66,9 +66,10 @@ Public Class StartTests
         Try
             Harness.Run(
                 Sub(h)
-                    Dim principal As Form1 = h.Start()
+                    Harness.SetSetting("ShowSplash", "1")
+                    h.Start()
                     Assert.Equal({Harness.Lang(49) & vbCrLf & vbCrLf & Harness.Lang(50) & vbCrLf & Harness.Lang(51)}, h.Messages)
-                    Assert.False(principal.Visible)
+                    Assert.Empty(Application.OpenForms.Cast(Of Form).Where(Function(f) Not f.IsDisposed))
                 End Sub)
         Finally
             File.Move("/MultiTrim.exe.away", "/MultiTrim.exe")
