@@ -7,21 +7,22 @@ static class Module1
     [STAThread]
     public static void Main(string[] Args)
     {
-        try
+        Console.WriteLine("");
+        Console.WriteLine("MultiTrim v0.2");
+        Console.WriteLine("Multi ROM Trimmer");
+        Console.WriteLine("SyreZo (C) 2007, Pat Example");
+        if (Args.Length == 0)
         {
-            Console.WriteLine("");
-            Console.WriteLine("MultiTrim v0.2");
-            Console.WriteLine("Multi ROM Trimmer");
-            Console.WriteLine("SyreZo (C) 2007, Pat Example");
-            if (Args.Length == 0)
-            {
-                Console.WriteLine("--------------------------------------");
-                Console.WriteLine("Contact me and send bug reports to: bugreports@mail.example");
-                Console.WriteLine("Usage:");
-                Console.WriteLine("MultiTrim <NDS|DSQ|GBA>");
-            }
-            int loopcount;
-            for (loopcount = 0; loopcount <= (Args.Length - 1); loopcount++)
+            Console.WriteLine("--------------------------------------");
+            Console.WriteLine("Contact me and send bug reports to: bugreports@mail.example");
+            Console.WriteLine("Usage:");
+            Console.WriteLine("MultiTrim <NDS|DSQ|GBA>");
+        }
+        int loopcount;
+        for (loopcount = 0; loopcount <= (Args.Length - 1); loopcount++)
+        {
+            // each file has its own handler, so a missing or unreadable one does not stop the others
+            try
             {
                 Console.WriteLine("--------------------------------------");
                 System.IO.FileInfo omg1 = new System.IO.FileInfo(Args[loopcount]);
@@ -77,11 +78,11 @@ static class Module1
                     Console.WriteLine("Nothing to do!");
                 }
             }
-        }
-        catch (Exception ex)
-        {
-            Console.WriteLine("----ERROR----    :  ");
-            Console.WriteLine(ex.Message);
+            catch (Exception ex)
+            {
+                Console.WriteLine("----ERROR----    :  ");
+                Console.WriteLine(ex.Message);
+            }
         }
     }
     public static object rom_end_offset(String filez)
@@ -90,11 +91,11 @@ static class Module1
         int filelength = (int)(Microsoft.VisualBasic.FileSystem.FileLen(filez) - 1L); // get file length in bytes
         System.IO.BinaryReader omg = new System.IO.BinaryReader(System.IO.File.OpenRead(filez));
         byte[] filedata = new byte[filelength + 1]; // create new byte and get the file length
-        omg.Read(filedata, 0, filelength); // read the file and store all bytes into the [byte] filedata
+        omg.Read(filedata, 0, filelength + 1); // read the file and store all bytes into the [byte] filedata
         omg.BaseStream.Flush();
         omg.Close();
         // comienzo del codigo que busca el "fin" de la ROM por medio del offset de los datos , nops o como se llame
-        int num2 = filedata[filelength - 1]; // se comienza por el final del archivo y se va en direccion contraria al indicio de donde pueda ser el fin del archivo
+        int num2 = filedata[filelength]; // se comienza por el final del archivo y se va en direccion contraria al indicio de donde pueda ser el fin del archivo
         // recordemos que filedata[] contiene todas lso bytes leidos del archivo
         // codigo vago pero funciona, solo se borran los datos finales basura
         int i=0;

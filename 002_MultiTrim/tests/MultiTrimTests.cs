@@ -73,6 +73,19 @@ public class MultiTrimTests : IDisposable
     }
 
     [Fact]
+    public void ARomWhoseLastByteIsDataKeepsIt()
+    {
+        byte[] rom = Rom("Ends.nds", 4999, 8007, 0xFF);
+        rom[8006] = 0x5A;
+        File.WriteAllBytes(Path.Combine(dir, "Ends.nds"), rom);
+
+        Run(Path.Combine(dir, "Ends.nds"));
+
+        byte[] trimmed = File.ReadAllBytes(Path.Combine(dir, "Ends.nds.trimmed"));
+        Assert.Equal(rom.Concat(new byte[9]), trimmed);
+    }
+
+    [Fact]
     public void WithoutArgumentsPrintsTheUsage()
     {
         string output = Run();
@@ -94,11 +107,14 @@ public class MultiTrimTests : IDisposable
     }
 
     [Fact]
-    public void AMissingFileReportsTheError()
+    public void AMissingFileReportsTheErrorAndTheNextFileIsStillTrimmed()
     {
-        string output = Run(Path.Combine(dir, "Missing.nds"));
+        byte[] next = Rom("Next.gba", 100, 3000, 0xFF);
+
+        string output = Run(Path.Combine(dir, "Missing.nds"), Path.Combine(dir, "Next.gba"));
 
         Assert.Contains("----ERROR----", output);
         Assert.Contains("Missing.nds", output);
+        Assert.Equal(next.Take(112), File.ReadAllBytes(Path.Combine(dir, "Next.gba.trimmed")));
     }
 }
