@@ -435,6 +435,12 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            ' Without its language file there is no text for the message, so the program only
+            ' closes, as Form1_Load does.
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -456,6 +462,7 @@ Public Class Form1
             Call initialkey()
             Call version_lookup()
             Call onlyone()
+            If Me.IsDisposed Then Exit Sub
             Call langdetect()
             Call make_claves0()
             Call primarylang()
@@ -478,12 +485,12 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
-            Dim sr As StreamReader = New StreamReader(dirimag)
-            loadstring = sr.ReadToEnd()
-            sr.Close()
             If File.Exists(Application.StartupPath & "\Language\" & current) = False Then
                 Application.Exit()
             Else
+                Dim sr As StreamReader = New StreamReader(dirimag)
+                loadstring = sr.ReadToEnd()
+                sr.Close()
                 Dim cadenas() As String = Split(loadstring, vbCrLf)
                 Dim tostring As String = "Error:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & cadenas(52)
                 Dim tipo1 As MsgBoxStyle = MsgBoxStyle.Critical
@@ -516,6 +523,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Return Text
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -549,6 +560,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -572,6 +587,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -593,6 +612,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -614,6 +637,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -656,6 +683,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -677,6 +708,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -698,6 +733,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -754,6 +793,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -840,6 +883,7 @@ Public Class Form1
                         ' processed strictly one after another.
                         fremio.Start()
                         fremio.WaitForExit()
+                        fremio.Close()
                         ' Success is judged only by the file ROMN{i}.nds.trimmed sitting beside
                         ' the copy.
                         If File.Exists(Application.StartupPath & "\TEMP\ROMN" & i & ".nds.trimmed") Then
@@ -847,6 +891,7 @@ Public Class Form1
                             Dim lol1 As String
                             editor = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
                             lol1 = editor.GetValue("ExtractDir")
+                            editor.Close()
                             Dim Cadena, Caden As String
                             Dim Han, Hen As Integer
                             Caden = dgrid.Item(1, i).Value
@@ -857,6 +902,7 @@ Public Class Form1
                             Cediste = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
                             Dim lol2 As String
                             lol2 = Cediste.GetValue("Cleans")
+                            Cediste.Close()
                             If lol2 = "" And lol2 = 0 Then
                                 Dim bo As RegistryKey
                                 bo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS ROM Cleaner", True)
@@ -874,6 +920,7 @@ Public Class Form1
                             Dim lol As String
                             editor1 = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
                             lol = editor1.GetValue("Cleans")
+                            editor1.Close()
                             ROMSN.Text = lol
                             Dim original = New System.IO.FileInfo(dgrid.Item(1, i).Value)
                             Dim trimmed = New System.IO.FileInfo(Application.StartupPath & "\TEMP\ROMN" & i & ".nds.trimmed")
@@ -887,6 +934,7 @@ Public Class Form1
                             ' Space is read as a number. make_claves2 writes "0" when it is blank,
                             ' so this read depends on startup having run.
                             Dim espaisead As Integer = speso1.GetValue("Space")
+                            speso1.Close()
                             Dim spacerpost As String = (spacerlong + espaisead)
                             Dim speso As RegistryKey
                             speso = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
@@ -900,6 +948,7 @@ Public Class Form1
                             Dim espacior1 As RegistryKey
                             espacior1 = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
                             Dim espais As String = espacior1.GetValue("Cleans")
+                            espacior1.Close()
                             Dim occurencer As String = dgrid.Item(1, i).Value.ToString
                             Dim occurence As Integer = occurencer.LastIndexOfAny(".")
                             Dim extension As String = occurencer.Remove(0, occurence + 1).ToUpper
@@ -907,7 +956,8 @@ Public Class Form1
                             ' characters (the dot and a three-letter extension), plus ".NDB".
                             ' "game.nds" gives History\NDText\game.NDB.
                             Dim b = Application.StartupPath & "\History\NDText\" & rom.Remove(hole, 4) & ".NDB"
-                            Dim newfile As FileStream = File.OpenWrite(b)
+                            ' Create empties a record left by an earlier clean of the same ROM.
+                            Dim newfile As FileStream = File.Create(b)
                             Dim getinguest As New StreamWriter(newfile, System.Text.Encoding.UTF8)
                             ' Seven fields are written in this order: name with the upper-case
                             ' extension, extension, original MB, trimmed MB, saved MB, clean count
@@ -938,7 +988,7 @@ Public Class Form1
                                 iconomatic.devuelve_tiles()
                                 mybitmap = iconomatic.devuelveme
                                 Dim icono As New FileStream(b1, FileMode.Create)
-                                mybitmap.Save(icono, System.Drawing.Imaging.ImageFormat.Bmp)
+                                mybitmap.Save(icono, System.Drawing.Imaging.ImageFormat.Png)
                                 icono.Close()
                             End If
                             ' The TEMP copy is deleted only after a successful trim. After a
@@ -952,6 +1002,7 @@ Public Class Form1
                                 Dim cons As RegistryKey
                                 cons = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
                                 Dim final As String = cons.GetValue("Sufix")
+                                cons.Close()
                                 ' With no ExtractDir, the trimmed ROM is placed beside its source
                                 ' under the full source path, then Sufix, then "." and the
                                 ' upper-cased extension. "C:\g\game.nds" with "-CLEANED-" gives
@@ -964,6 +1015,7 @@ Public Class Form1
                                 Dim cons1 As RegistryKey
                                 cons1 = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
                                 Dim final1 As String = cons1.GetValue("Sufix")
+                                cons1.Close()
                                 If Directory.Exists(lol1) = False Then
                                     Directory.CreateDirectory(lol1)
                                 End If
@@ -978,11 +1030,13 @@ Public Class Form1
                             Dim esloveniai As String
                             esclaveiro = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
                             esloveniai = esclaveiro.GetValue("Sound2Enabled")
+                            esclaveiro.Close()
                             If esloveniai = "1" Then
                                 Dim screch2 As RegistryKey
                                 Dim soundcher2 As String
                                 screch2 = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
                                 soundcher2 = screch2.GetValue("Sound2Media")
+                                screch2.Close()
                                 If File.Exists(soundcher2) = False Then
                                 Else
                                     Sound.PlayWaveSystem(soundcher2)
@@ -1046,6 +1100,7 @@ Public Class Form1
                             Dim bollonel As String
                             bolloFate = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
                             bollonel = bolloFate.GetValue("BalloonTip")
+                            bolloFate.Close()
                             ' Balloons appear only when BalloonTip is "1". The text uses the same
                             ' rounded percent that picked the tray icon.
                             If bollonel = "1" Then
@@ -1060,6 +1115,7 @@ Public Class Form1
                             Dim bollonel As String
                             bolloFate = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
                             bollonel = bolloFate.GetValue("BalloonTip")
+                            bolloFate.Close()
                             If bollonel = "1" Then
                                 Dim dirc As String = dgrid.Item(1, i).Value
                                 Dim devc As Integer = dirc.LastIndexOfAny("\/")
@@ -1098,6 +1154,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -1137,10 +1197,11 @@ Public Class Form1
                     han = caden.LastIndexOfAny(".")
                     cadena = caden.Remove(0, han + 1).ToUpper
                     rahen = rutas(i).LastIndexOfAny(".")
-                    ' Removes the dot and three characters; each branch below then adds the
-                    ' extension back in lower case. "C:\a\Game.NDS" becomes "C:\a\Game" and is
-                    ' listed as "C:\a\Game.nds". For "x.nds.dsq" only ".dsq" is removed.
-                    rutas(i) = rutas(i).Remove(rahen, 4)
+                    ' For the four ROM types, removes the dot and three characters; each branch
+                    ' below then adds the extension back in lower case. "C:\a\Game.NDS" becomes
+                    ' "C:\a\Game" and is listed as "C:\a\Game.nds". For "x.nds.dsq" only ".dsq" is
+                    ' removed. Other names, with or without a dot, stay as they are.
+                    If cadena = "NDS" Or cadena = "IDS" Or cadena = "GBA" Or cadena = "DSQ" Then rutas(i) = rutas(i).Remove(rahen, 4)
 
                     ' Only NDS, IDS, GBA and DSQ files are added; the others are passed over
                     ' without a message. Only NDS rows get an icon read from the ROM, and the rest
@@ -1203,6 +1264,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -1218,7 +1283,8 @@ Public Class Form1
 
     Private Sub dgrid_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgrid.DragEnter
         Try
-            e.Effect = DragDropEffects.Copy
+            ' Only files are taken; other data, such as dragged text, is refused.
+            If e.Data.GetDataPresent(DataFormats.FileDrop) Then e.Effect = DragDropEffects.Copy
         Catch ex As Exception
             Dim dirimag As String
             Dim loadstring As String
@@ -1317,6 +1383,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -1348,6 +1418,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -1372,6 +1446,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -1416,6 +1494,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -1437,6 +1519,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()
@@ -1458,6 +1544,10 @@ Public Class Form1
             Dim language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
             Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
+            If File.Exists(dirimag) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
             sr.Close()

@@ -12,10 +12,11 @@ Public Class agradecimientos
         Dim regkey As RegistryKey
         Dim CurrentLang As String
         Dim ArchiveLanguaje As String
-        regkey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+        regkey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
         ' CurLang holds the language file name, which is looked up in the Language folder next to
         ' the executable.
         CurrentLang = regkey.GetValue("CurLang") 'Lee el registry del Cleaner
+        regkey.Close()
 
         ArchiveLanguaje = Application.StartupPath & "\Language\" & CurrentLang
 
@@ -56,10 +57,17 @@ Public Class agradecimientos
             Dim regkey As RegistryKey
             Dim CurrentLang As String
             Dim ArchiveLanguaje As String
-            regkey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            regkey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             CurrentLang = regkey.GetValue("CurLang") 'Lee el registry del Cleaner
+            regkey.Close()
 
             ArchiveLanguaje = Application.StartupPath & "\Language\" & CurrentLang
+            ' Without its language file there is no text for the message, so the program only
+            ' closes, as Form1_Load does.
+            If File.Exists(ArchiveLanguaje) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
 
             Dim sFichero As String = ArchiveLanguaje
             Dim Reader As IO.StreamReader
@@ -98,10 +106,15 @@ Public Class agradecimientos
             Dim regkey As RegistryKey
             Dim CurrentLang As String
             Dim ArchiveLanguaje As String
-            regkey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            regkey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             CurrentLang = regkey.GetValue("CurLang") 'Lee el registry del Cleaner
+            regkey.Close()
 
             ArchiveLanguaje = Application.StartupPath & "\Language\" & CurrentLang
+            If File.Exists(ArchiveLanguaje) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
 
             Dim sFichero As String = ArchiveLanguaje
             Dim Reader As IO.StreamReader

@@ -10,10 +10,10 @@ Public Class ayuda
         Dim textofichero As String 'Texto total del fichero
         Dim lineas() As String 'Array con cada translated
 
-        ' The key is opened with write access, although only CurLang is read from it.
-        Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+        Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
         Dim lang As String
         lang = rkey.GetValue("CurLang")
+        rkey.Close()
 
         ' CurLang is appended as is, so it must hold the file name with any extension. For
         ' example, a value of "English.txt" gives StartupPath\Language\English.txt.
@@ -62,9 +62,10 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
 
@@ -88,17 +89,23 @@ Public Class ayuda
             texto.Text = lineas(95)
 
         Catch ex As Exception
-            ' The Catch reads the language file again to get the error text. An exception raised
-            ' inside this block is not handled by this Try and leaves the handler.
+            ' The Catch reads the language file again to get the error text.
             Dim filetoread As String        'Path
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
+            ' Without its language file there is no text for the message, so the program only
+            ' closes, as Form1_Load does.
+            If File.Exists(filetoread) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
 
             ' Creamos un objeto StreamReader
 
@@ -139,9 +146,10 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
 
@@ -168,11 +176,16 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
+            If File.Exists(filetoread) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
 
             ' Creamos un objeto StreamReader
 
@@ -207,9 +220,10 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
 
@@ -236,11 +250,16 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
+            If File.Exists(filetoread) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
 
             ' Creamos un objeto StreamReader
 
@@ -275,9 +294,10 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
 
@@ -304,11 +324,16 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
+            If File.Exists(filetoread) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
 
             ' Creamos un objeto StreamReader
 
@@ -343,9 +368,10 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
 
@@ -372,11 +398,16 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
+            If File.Exists(filetoread) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
 
             ' Creamos un objeto StreamReader
 
@@ -411,9 +442,10 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
 
@@ -440,11 +472,16 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
+            If File.Exists(filetoread) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
 
             ' Creamos un objeto StreamReader
 
@@ -479,9 +516,10 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
 
@@ -508,11 +546,16 @@ Public Class ayuda
             Dim textofichero As String 'Texto total del fichero
             Dim lineas() As String 'Array con cada translated
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim lang As String
             lang = rkey.GetValue("CurLang")
+            rkey.Close()
 
             filetoread = Application.StartupPath & "\Language\" & lang
+            If File.Exists(filetoread) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
 
             ' Creamos un objeto StreamReader
 

@@ -7,7 +7,7 @@ Public Class estadistikas
     Private Sub estadistikas_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Try
             Dim lineas() As String = idioma.lineas()
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner")
             Me.Text = lineas(65)
             Label1.Text = lineas(66)
             Label2.Text = rkey.GetValue("Cleans")

@@ -14,7 +14,7 @@ Public Class extractfold
             Button1.Text = lineas(105)
             Button2.Text = lineas(106)
             FolderBrowserDialog1.Description = lineas(103)
-            TextBox1.Text = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True).GetValue("ExtractDir")
+            TextBox1.Text = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner").GetValue("ExtractDir")
         Catch ex As Exception
             muestra_error(ex)
         End Try

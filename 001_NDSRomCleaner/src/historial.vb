@@ -19,8 +19,9 @@ Public Class historial
 
         ' A missing registry key leaves rkey as Nothing, so the next line throws. Callers need
         ' this call inside a Try.
-        Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+        Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
         Dim CurrentLang As String = CStr(rkey.GetValue("CurLang"))
+        rkey.Close()
 
         RutaLang = Application.StartupPath & "\Language\" & CurrentLang
         LecturadelLang = New StreamReader(RutaLang)
@@ -124,7 +125,8 @@ Public Class historial
                     Dim bitmap As FileStream
                     rutadelaimg = Application.StartupPath & "\History\NDIcons\" & ListBox1.Items.Item(0) & ".PNG"
                     bitmap = New FileStream(rutadelaimg, FileMode.Open)
-                    PictureBox2.Image = System.Drawing.Image.FromStream(bitmap)
+                    ' A copy is shown: an image read from a stream needs that stream while it lives.
+                    PictureBox2.Image = New Bitmap(System.Drawing.Image.FromStream(bitmap))
                     bitmap.Close()
                 End If
             End If
@@ -135,9 +137,16 @@ Public Class historial
             Dim ArchivoLangErr As String
             Dim OrganizadorLangErr() As String
             Dim errorbox As Long
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurrentLang As String = CStr(rkey.GetValue("CurLang"))
+            rkey.Close()
             RutaLangErr = Application.StartupPath & "\Language\" & CurrentLang
+            ' Without its language file there is no text for the message, so the program only
+            ' closes, as Form1_Load does.
+            If File.Exists(RutaLangErr) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             LecturadelLangErr = New StreamReader(RutaLangErr)
             ArchivoLangErr = LecturadelLangErr.ReadToEnd
             LecturadelLangErr.Close()
@@ -194,9 +203,14 @@ Public Class historial
             Dim ArchivoLangErr As String
             Dim OrganizadorLangErr() As String
             Dim errorbox As Long
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurrentLang As String = CStr(rkey.GetValue("CurLang"))
+            rkey.Close()
             RutaLangErr = Application.StartupPath & "\Language\" & CurrentLang
+            If File.Exists(RutaLangErr) = False Then
+                Application.Exit()
+                Return TotalSize
+            End If
             LecturadelLangErr = New StreamReader(RutaLangErr)
             ArchivoLangErr = LecturadelLangErr.ReadToEnd
             LecturadelLangErr.Close()
@@ -215,8 +229,9 @@ Public Class historial
             Dim LecturadelLang As StreamReader
             Dim OrganizadorLang() As String
 
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurrentLang As String = CStr(rkey.GetValue("CurLang"))
+            rkey.Close()
 
             RutaLang = Application.StartupPath & "\Language\" & CurrentLang
             LecturadelLang = New StreamReader(RutaLang)
@@ -279,9 +294,14 @@ Public Class historial
             Dim ArchivoLangErr As String
             Dim OrganizadorLangErr() As String
             Dim errorbox As Long
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurrentLang As String = CStr(rkey.GetValue("CurLang"))
+            rkey.Close()
             RutaLangErr = Application.StartupPath & "\Language\" & CurrentLang
+            If File.Exists(RutaLangErr) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             LecturadelLangErr = New StreamReader(RutaLangErr)
             ArchivoLangErr = LecturadelLangErr.ReadToEnd
             LecturadelLangErr.Close()
@@ -329,7 +349,7 @@ Public Class historial
                 Dim rutadelaimg As String = Application.StartupPath & "\History\NDIcons\" & ListBox1.SelectedItem & ".PNG"
                 Dim bitmap As FileStream
                 bitmap = New FileStream(rutadelaimg, FileMode.Open)
-                PictureBox2.Image = System.Drawing.Image.FromStream(bitmap)
+                PictureBox2.Image = New Bitmap(System.Drawing.Image.FromStream(bitmap))
                 bitmap.Close()
             End If
         Catch ex As Exception
@@ -339,9 +359,14 @@ Public Class historial
             Dim ArchivoLangErr As String
             Dim OrganizadorLangErr() As String
             Dim errorbox As Long
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurrentLang As String = CStr(rkey.GetValue("CurLang"))
+            rkey.Close()
             RutaLangErr = Application.StartupPath & "\Language\" & CurrentLang
+            If File.Exists(RutaLangErr) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             LecturadelLangErr = New StreamReader(RutaLangErr)
             ArchivoLangErr = LecturadelLangErr.ReadToEnd
             LecturadelLangErr.Close()

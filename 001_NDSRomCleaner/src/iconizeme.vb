@@ -14,7 +14,7 @@ Class iconizeme
     Sub limits()
         Dim graficos As FileStream
         Dim entrada As BinaryReader
-        graficos = New FileStream(archivo, FileMode.Open)
+        graficos = New FileStream(archivo, FileMode.Open, FileAccess.Read)
         entrada = New BinaryReader(graficos)
         ' Offset 104 holds a 4-byte little-endian value that paleta_colores and devuelve_tiles use
         ' as the icon base.
@@ -89,24 +89,31 @@ Class iconizeme
     Sub paleta_colores()
         Dim graficos As FileStream
         Dim entrada As BinaryReader
-        graficos = New FileStream(archivo, FileMode.Open)
-        entrada = New BinaryReader(graficos)
-        masmas = BitConverter.ToInt32(limites_arr, 0)
+        graficos = New FileStream(archivo, FileMode.Open, FileAccess.Read)
+        ' The file is closed even when the offset is out of range, so it is not left locked.
+        Try
+            entrada = New BinaryReader(graficos)
+            masmas = BitConverter.ToInt32(limites_arr, 0)
 
-        entrada.BaseStream.Position = masmas + &H220
-        bytepaleta = entrada.ReadBytes(32)
-        graficos.Close()
+            entrada.BaseStream.Position = masmas + &H220
+            bytepaleta = entrada.ReadBytes(32)
+        Finally
+            graficos.Close()
+        End Try
     End Sub
     Sub devuelve_tiles()
         Dim graficos As FileStream
         Dim entrada As BinaryReader
-        graficos = New FileStream(archivo, FileMode.Open)
-        entrada = New BinaryReader(graficos)
-        masmas = BitConverter.ToInt32(limites_arr, 0)
-        entrada.BaseStream.Position = masmas + &H20
-        ' 512 bytes make 16 tiles of 32 bytes. The extra byte lets ToUInt16 read at index 511.
-        bytetiles = entrada.ReadBytes(513)
-        graficos.Close()
+        graficos = New FileStream(archivo, FileMode.Open, FileAccess.Read)
+        Try
+            entrada = New BinaryReader(graficos)
+            masmas = BitConverter.ToInt32(limites_arr, 0)
+            entrada.BaseStream.Position = masmas + &H20
+            ' 512 bytes make 16 tiles of 32 bytes. The extra byte lets ToUInt16 read at index 511.
+            bytetiles = entrada.ReadBytes(513)
+        Finally
+            graficos.Close()
+        End Try
     End Sub
     ''' <summary>
     ''' Parses four binary digits; for example "1010" gives 10.

@@ -40,9 +40,10 @@ Public Class langSELECT
             reginic.Close()
             Dim regcur As RegistryKey
             ' Registry names ignore case, so this is the same key written above.
-            regcur = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            regcur = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim cur1 As String
             cur1 = regcur.GetValue("CurLang")
+            regcur.Close()
             Dim cur2 As String
             cur2 = Application.StartupPath & "\Language\" & cur1
             Dim entrada As StreamReader

@@ -35,7 +35,7 @@ Public Class mainoptions
                 archivo = archivo.Remove(0, archivo.LastIndexOfAny("\/") + 1)
                 ComboBox1.Items.Add(archivo.Remove(archivo.LastIndexOfAny("."), 4))
             Next
-            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner")
             Dim actual As String = rkey.GetValue("CurLang")
             ComboBox1.SelectedItem = actual.Remove(actual.LastIndexOfAny("."), 4)
             TextBox1.Text = rkey.GetValue("ExtractDir")

@@ -11,8 +11,9 @@ Public Class rellen
         Dim Contents As String
         Dim HRet As String()
         ' OpenSubKey returns Nothing for a missing key, and the next line then throws.
-        Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+        Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
         Dim CurLang As String = NT.GetValue("CurLang")
+        NT.Close()
         FilePath = Application.StartupPath & "\Language\" & CurLang
         SR = New System.IO.StreamReader(FilePath)
         Contents = SR.ReadToEnd()
@@ -56,8 +57,9 @@ Public Class rellen
             Dim SR As System.IO.StreamReader
             Dim Contents As String
             Dim HRet As String()
-            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurLang As String = NT.GetValue("CurLang")
+            NT.Close()
             FilePath = Application.StartupPath & "\Language\" & CurLang
             SR = New System.IO.StreamReader(FilePath)
             Contents = SR.ReadToEnd()
@@ -186,15 +188,28 @@ Public Class rellen
                     Dim VbC = MsgBoxStyle.Information
                     Dim VbD As MsgBoxStyle = MsgBox(vbB, VbC, "NDS Rom Cleaner 2.0b")
                 End If
+                ' An empty file or one over 128 MB has no size to fill up to.
+                If filexz = 0 Or filexz > 134217728 Then
+                    Label5.Text = "S/N"
+                    Button2.Enabled = False
+                    Button3.Enabled = False
+                End If
             End If
         Catch ex As Exception
             Dim FilePath As String
             Dim SR As System.IO.StreamReader
             Dim Contents As String
             Dim HRet As String()
-            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurLang As String = NT.GetValue("CurLang")
+            NT.Close()
             FilePath = Application.StartupPath & "\Language\" & CurLang
+            ' Without its language file there is no text for the message, so the program only
+            ' closes, as Form1_Load does.
+            If System.IO.File.Exists(FilePath) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             SR = New System.IO.StreamReader(FilePath)
             Contents = SR.ReadToEnd()
             SR.Close()
@@ -216,8 +231,9 @@ Public Class rellen
             Dim SR As System.IO.StreamReader
             Dim Contents As String
             Dim HRet As String()
-            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurLang As String = NT.GetValue("CurLang")
+            NT.Close()
             FilePath = Application.StartupPath & "\Language\" & CurLang
             SR = New System.IO.StreamReader(FilePath)
             Contents = SR.ReadToEnd()
@@ -240,9 +256,14 @@ Public Class rellen
             Dim SR As System.IO.StreamReader
             Dim Contents As String
             Dim HRet As String()
-            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurLang As String = NT.GetValue("CurLang")
+            NT.Close()
             FilePath = Application.StartupPath & "\Language\" & CurLang
+            If System.IO.File.Exists(FilePath) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             SR = New System.IO.StreamReader(FilePath)
             Contents = SR.ReadToEnd()
             SR.Close()
@@ -266,8 +287,9 @@ Public Class rellen
             Dim SR As System.IO.StreamReader
             Dim Contents As String
             Dim HRet As String()
-            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurLang As String = NT.GetValue("CurLang")
+            NT.Close()
             FilePath = Application.StartupPath & "\Language\" & CurLang
             SR = New System.IO.StreamReader(FilePath)
             Contents = SR.ReadToEnd()
@@ -356,9 +378,14 @@ Public Class rellen
             Dim SR As System.IO.StreamReader
             Dim Contents As String
             Dim HRet As String()
-            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurLang As String = NT.GetValue("CurLang")
+            NT.Close()
             FilePath = Application.StartupPath & "\Language\" & CurLang
+            If System.IO.File.Exists(FilePath) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             SR = New System.IO.StreamReader(FilePath)
             Contents = SR.ReadToEnd()
             SR.Close()
@@ -408,9 +435,14 @@ Public Class rellen
             Dim SR As System.IO.StreamReader
             Dim Contents As String
             Dim HRet As String()
-            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurLang As String = NT.GetValue("CurLang")
+            NT.Close()
             FilePath = Application.StartupPath & "\Language\" & CurLang
+            If System.IO.File.Exists(FilePath) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             SR = New System.IO.StreamReader(FilePath)
             Contents = SR.ReadToEnd()
             SR.Close()
@@ -437,12 +469,11 @@ Public Class rellen
         brxxs.Read(brvxs, 0, stxxs)
         brxxs.BaseStream.Flush()
         brxxs.Close()
-        Dim bpxs As Integer = brvxs(stxxs - 1)
+        Dim bpxs As Integer = brvxs(Math.Max(stxxs - 1, 0))
         Dim byx As Integer = bpxs
-        ' Walks back from the second-to-last byte while bytes equal it. A 1-byte file, or one
-        ' whose bytes all match up to that point, pushes the index below zero. That exception
-        ' reaches Button3_Click, whose handler exits.
-        While byx = bpxs
+        ' Walks back from the second-to-last byte while bytes equal it, and stops at the first
+        ' byte, so a 1-byte file or one whose bytes all match ends there.
+        While byx = bpxs AndAlso stxxs > 0
             stxxs = stxxs - 1
             byx = brvxs(stxxs)
         End While
@@ -463,7 +494,7 @@ Public Class rellen
         brxxs.Close()
         Dim bpxs As Integer = brvxs(stxxs - 1)
         Dim byx As Integer = bpxs
-        While byx = bpxs
+        While byx = bpxs AndAlso stxxs > 0
             stxxs = stxxs - 1
             byx = brvxs(stxxs)
         End While
@@ -484,7 +515,7 @@ Public Class rellen
         brxxs.Close()
         Dim bpxs As Integer = brvxs(stxxs - 1)
         Dim byx As Integer = bpxs
-        While byx = bpxs
+        While byx = bpxs AndAlso stxxs > 0
             stxxs = stxxs - 1
             byx = brvxs(stxxs)
         End While
@@ -505,7 +536,7 @@ Public Class rellen
         brxxs.Close()
         Dim bpxs As Integer = brvxs(stxxs - 1)
         Dim byx As Integer = bpxs
-        While byx = bpxs
+        While byx = bpxs AndAlso stxxs > 0
             stxxs = stxxs - 1
             byx = brvxs(stxxs)
         End While
@@ -526,7 +557,7 @@ Public Class rellen
         brxxs.Close()
         Dim bpxs As Integer = brvxs(stxxs - 1)
         Dim byx As Integer = bpxs
-        While byx = bpxs
+        While byx = bpxs AndAlso stxxs > 0
             stxxs = stxxs - 1
             byx = brvxs(stxxs)
         End While
@@ -547,7 +578,7 @@ Public Class rellen
         brxxs.Close()
         Dim bpxs As Integer = brvxs(stxxs - 1)
         Dim byx As Integer = bpxs
-        While byx = bpxs
+        While byx = bpxs AndAlso stxxs > 0
             stxxs = stxxs - 1
             byx = brvxs(stxxs)
         End While
@@ -568,7 +599,7 @@ Public Class rellen
         brxxs.Close()
         Dim bpxs As Integer = brvxs(stxxs - 1)
         Dim byx As Integer = bpxs
-        While byx = bpxs
+        While byx = bpxs AndAlso stxxs > 0
             stxxs = (stxxs - 1)
             byx = brvxs(stxxs)
         End While
@@ -589,7 +620,7 @@ Public Class rellen
         brxxs.Close()
         Dim bpxs As Integer = brvxs(stxxs - 1)
         Dim byx As Integer = bpxs
-        While byx = bpxs
+        While byx = bpxs AndAlso stxxs > 0
             stxxs = (stxxs - 1)
             byx = brvxs(stxxs)
         End While
@@ -612,9 +643,14 @@ Public Class rellen
             Dim SR As System.IO.StreamReader
             Dim Contents As String
             Dim HRet As String()
-            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim NT As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
             Dim CurLang As String = NT.GetValue("CurLang")
+            NT.Close()
             FilePath = Application.StartupPath & "\Language\" & CurLang
+            If System.IO.File.Exists(FilePath) = False Then
+                Application.Exit()
+                Exit Sub
+            End If
             SR = New System.IO.StreamReader(FilePath)
             Contents = SR.ReadToEnd()
             SR.Close()

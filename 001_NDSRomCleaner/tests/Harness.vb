@@ -28,9 +28,11 @@ Public Class Harness
             Sub()
                 Try
                     Dim h As New Harness(firstRun)
+                    AddHandler Application.ThreadException, AddressOf h.Unhandled
                     Try
                         body(h)
                     Finally
+                        RemoveHandler Application.ThreadException, AddressOf h.Unhandled
                         h.reloj.Stop()
                         If Directory.Exists(h.Dir) Then Directory.Delete(h.Dir, True)
                         For Each f As Form In Application.OpenForms.Cast(Of Form).ToList()
@@ -67,6 +69,11 @@ Public Class Harness
             clave.Close()
         End If
         reloj.Start()
+    End Sub
+
+    ''' <summary>An exception that no handler of the program caught is recorded too.</summary>
+    Private Sub Unhandled(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
+        Messages.Add("unhandled " & e.Exception.Message)
     End Sub
 
     Public Shared Function Setting(ByVal name As String) As String

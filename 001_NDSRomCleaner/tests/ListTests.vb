@@ -21,7 +21,10 @@ Public Class ListTests
                 Dim principal As Form1 = h.Start()
                 h.Steps(Harness.Lang(32)) = Sub(f) Harness.Pick(principal.ROM_OPEN, gba, nds, ids, dsq)
 
-                principal.ANADIR.PerformClick()
+                ' The NDS ROM is held open for reading meanwhile, as an emulator would hold it.
+                Using abierta As New FileStream(nds, FileMode.Open, FileAccess.Read, FileShare.Read)
+                    principal.ANADIR.PerformClick()
+                End Using
 
                 Assert.Empty(h.Messages)
                 Dim rutas = principal.dgrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value).ToList()
@@ -46,9 +49,16 @@ Public Class ListTests
         Harness.Run(
             Sub(h)
                 Dim principal As Form1 = h.Start()
+                Dim texto As New DragEventArgs(New DataObject(DataFormats.Text, "Game.nds"), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+                Harness.Raise(principal.dgrid, "OnDragEnter", texto)
+                Dim archivos As New DragEventArgs(New DataObject(DataFormats.FileDrop, {"Game.nds"}), 0, 0, 0, DragDropEffects.Copy, DragDropEffects.None)
+                Harness.Raise(principal.dgrid, "OnDragEnter", archivos)
 
-                Drop(principal, h.Rom("Roms/Game.nds", 8192, 5000), Path.Combine(h.Dir, "Gone.nds"), h.Rom("Roms/Other.gba", 8192, 5000))
+                Drop(principal, h.Rom("Roms/Game.nds", 8192, 5000), Path.Combine(h.Dir, "Gone.nds"), h.Rom("Roms/Readme", 8192, 5000),
+                     h.Rom("Roms/Old.gb", 8192, 5000), h.Rom("Roms/Other.gba", 8192, 5000))
 
+                Assert.Equal(DragDropEffects.None, texto.Effect)
+                Assert.Equal(DragDropEffects.Copy, archivos.Effect)
                 Assert.Equal({Harness.Lang(64)}, h.Messages)
                 Assert.Equal({Path.Combine(h.Dir, "Roms/Game.nds"), Path.Combine(h.Dir, "Roms/Other.gba")},
                              principal.dgrid.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(1).Value))

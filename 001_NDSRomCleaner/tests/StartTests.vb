@@ -61,6 +61,44 @@ Public Class StartTests
     End Sub
 
     <Fact>
+    Public Sub AMissingLanguageFileIsReportedAndTheProgramEnds()
+        Harness.Run(
+            Sub(h)
+                Harness.SetSetting("CurLang", "Missing.inf")
+                h.Start()
+                Assert.Equal({"The language file selected is Missing.inf but this not exists" & vbCrLf &
+                              "in the Language folder of the application, run again the install application, and try again."}, h.Messages)
+                Assert.Empty(Application.OpenForms.Cast(Of Form).Where(Function(f) Not f.IsDisposed))
+            End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub ASecondInstanceEndsAndLeavesTheFirstOnesFilesAlone()
+        Harness.Run(
+            Sub(h)
+                ' Two processes named Cleaner: on Windows the count includes the program itself.
+                Dim programa As String = Path.Combine(h.Dir, "Cleaner")
+                Directory.CreateDirectory(h.Dir)
+                File.Copy("/bin/sleep", programa)
+                Dim otros As Process() = {Process.Start(programa, "60"), Process.Start(programa, "60")}
+                Dim enUso As String = Path.Combine(Harness.Folder, "TEMP", "ROMN0.nds")
+                Directory.CreateDirectory(Path.GetDirectoryName(enUso))
+                File.WriteAllText(enUso, "ROM being cleaned")
+                Try
+                    Dim principal As Form1 = h.Start()
+                    Assert.True(principal.IsDisposed)
+                    Assert.True(File.Exists(enUso))
+                    Assert.Empty(h.Messages)
+                Finally
+                    For Each otro As Process In otros
+                        otro.Kill()
+                        otro.WaitForExit()
+                    Next
+                End Try
+            End Sub)
+    End Sub
+
+    <Fact>
     Public Sub WithoutMultiTrimItSaysSoAndEnds()
         File.Move("/MultiTrim.exe", "/MultiTrim.exe.away")
         Try

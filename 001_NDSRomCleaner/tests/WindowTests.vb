@@ -24,6 +24,17 @@ Public Class WindowTests
                 Dim esperado As New List(Of String) From {Harness.Lang(85) & "|" & Harness.Lang(87) & "|" & Harness.Lang(94)}
                 esperado.AddRange(Enumerable.Range(95, 7).Select(Function(n) Harness.Lang(n)))
                 Assert.Equal(esperado.Concat(esperado), textos)
+
+                ' A topic clicked once the language file is gone closes the program.
+                h.Steps("ayuda") =
+                    Sub(f)
+                        File.Move(Path.Combine(Harness.Folder, "Language", "Default.inf"), Path.Combine(h.Dir, "Default.inf"))
+                        Harness.Raise(CType(f, ayuda).Label1, "OnClick", EventArgs.Empty)
+                    End Sub
+                Directory.CreateDirectory(h.Dir)
+                principal.AyudaToolStripMenuItem.PerformClick()
+                Assert.Empty(h.Messages)
+                Assert.Empty(Application.OpenForms.Cast(Of Form).Where(Function(f) Not f.IsDisposed))
             End Sub)
     End Sub
 
