@@ -7,11 +7,16 @@ Imports Microsoft.Win32
 ''' do.
 ''' </summary>
 Module idioma
-    Function lineas() As String()
+    ''' <summary>The language file that CurLang names.</summary>
+    Function archivo() As String
         Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
         Dim current As String = rkey.GetValue("CurLang")
         rkey.Close()
-        Dim lector As New StreamReader(Application.StartupPath & "\Language\" & current)
+        Return Application.StartupPath & "\Language\" & current
+    End Function
+
+    Function lineas() As String()
+        Dim lector As New StreamReader(archivo())
         Dim contenido As String = lector.ReadToEnd
         lector.Close()
         Return Split(contenido, vbCrLf)
@@ -22,10 +27,7 @@ Module idioma
     ''' file there is no text for the message, so it only exits, as Form1_Load does.
     ''' </summary>
     Sub muestra_error(ByVal ex As Exception)
-        Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner")
-        Dim current As String = rkey.GetValue("CurLang")
-        rkey.Close()
-        If File.Exists(Application.StartupPath & "\Language\" & current) Then
+        If File.Exists(archivo()) Then
             MsgBox("Error:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & lineas()(52), MsgBoxStyle.Critical, "NDS Rom Cleaner 2.0b")
         End If
         Application.Exit()
