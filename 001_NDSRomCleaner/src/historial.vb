@@ -342,6 +342,7 @@ Public Class historial
             TrackBar1.Maximum = sb
             ' Value is set after Maximum for the same range rule as in the load handler.
             TrackBar1.Value = sd
+            Dim anterior As Image = PictureBox2.Image
             If Not File.Exists(Application.StartupPath & "\History\NDIcons\" & ListBox1.SelectedItem & ".PNG") Then
                 PictureBox2.Image = noimg.Images(0)
 
@@ -352,6 +353,8 @@ Public Class historial
                 PictureBox2.Image = New Bitmap(System.Drawing.Image.FromStream(bitmap))
                 bitmap.Close()
             End If
+            ' The record shown before is no longer drawn.
+            If anterior IsNot Nothing Then anterior.Dispose()
         Catch ex As Exception
             Dim LogerrorMessage As String
             Dim RutaLangErr As String
