@@ -14,6 +14,7 @@ Public Class estadistikas
             Label3.Text = lineas(67)
             Label4.Text = rkey.GetValue("Space") & " " & lineas(68)
             Button1.Text = lineas(6)
+            rkey.Close()
         Catch ex As Exception
             muestra_error(ex)
         End Try

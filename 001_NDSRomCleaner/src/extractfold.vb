@@ -14,7 +14,9 @@ Public Class extractfold
             Button1.Text = lineas(105)
             Button2.Text = lineas(106)
             FolderBrowserDialog1.Description = lineas(103)
-            TextBox1.Text = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner").GetValue("ExtractDir")
+            Dim rkey As RegistryKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner")
+            TextBox1.Text = rkey.GetValue("ExtractDir")
+            rkey.Close()
         Catch ex As Exception
             muestra_error(ex)
         End Try

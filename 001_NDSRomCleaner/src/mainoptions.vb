@@ -48,6 +48,7 @@ Public Class mainoptions
             CheckBox4.Checked = rkey.GetValue("ShowSplash") = "1"
             CheckBox5.Checked = rkey.GetValue("Sound1Enabled") = "1"
             CheckBox6.Checked = rkey.GetValue("Sound2Enabled") = "1"
+            rkey.Close()
         Catch ex As Exception
             muestra_error(ex)
         End Try

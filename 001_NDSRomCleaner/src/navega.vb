@@ -1,7 +1,6 @@
 ''' <summary>
 ''' A browser window on the address that the thanks window's LinkLabel1 shows, named in its title
-''' as well. agradecimientos
-''' shows it modally, so closing it returns there.
+''' as well. agradecimientos shows it modally, so closing it returns there.
 ''' </summary>
 Public Class navega
     Private Sub navega_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
