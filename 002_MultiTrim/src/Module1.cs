@@ -25,24 +25,23 @@ static class Module1
             try
             {
                 Console.WriteLine("--------------------------------------");
-                System.IO.FileInfo omg1 = new System.IO.FileInfo(Args[loopcount]);
-                int torigsize = (int)Math.Round(omg1.Length / 1024.0); // original size in KB
+                System.IO.FileInfo original = new System.IO.FileInfo(Args[loopcount]);
+                int torigsize = (int)Math.Round(original.Length / 1024.0); // original size in KB
                 Console.WriteLine("File Selected    :  " + Args[loopcount]);
-                String romType = Args[loopcount];
-                int typeIndex = romType.LastIndexOfAny(".".ToCharArray());
-                String type = romType.Remove(0, typeIndex + 1).ToUpper();
-                Console.WriteLine("File Type        :  " + romType.Remove(0, typeIndex + 1).ToUpper());
+                String fileName = Args[loopcount];
+                int typeIndex = fileName.LastIndexOfAny(".".ToCharArray());
+                String type = fileName.Remove(0, typeIndex + 1).ToUpper();
+                Console.WriteLine("File Type        :  " + type);
                 Console.WriteLine("Original Size    :  " + (torigsize).ToString() + " KBs");
                 if (type == "NDS" | type == "GBA" | type == "DSQ")
                 {
                     // nds
                     if (type == "NDS")
                     {
-                        string reoffset = rom_end_offset(Args[loopcount]).ToString();
-                        rom_trim(Args[loopcount], int.Parse(reoffset));
-                        System.IO.FileInfo omg = new System.IO.FileInfo(Args[loopcount] + ".trimmed");
-                        int tnewsize = (int)Math.Round(omg.Length / 1024.0); // new size
-                        int tdifsize = (int)Math.Round(omg1.Length / 1024.0 - omg.Length / 1024.0); // size of the difference between then original and trimmed file
+                        rom_trim(Args[loopcount], rom_end_offset(Args[loopcount]));
+                        System.IO.FileInfo trimmed = new System.IO.FileInfo(Args[loopcount] + ".trimmed");
+                        int tnewsize = (int)Math.Round(trimmed.Length / 1024.0); // new size
+                        int tdifsize = (int)Math.Round(original.Length / 1024.0 - trimmed.Length / 1024.0); // size of the difference between then original and trimmed file
                         Console.WriteLine("Trimmed Size     :  " + tnewsize.ToString() + " KBs");
                         Console.WriteLine("Space Trimmed    :  " + tdifsize.ToString() + " KBs");
                         Console.WriteLine("Name of new file :  " + Args[loopcount] + ".trimmed");
@@ -50,11 +49,10 @@ static class Module1
                     // gba
                     if (type == "GBA")
                     {
-                        string reoffset = rom_end_offset(Args[loopcount]).ToString();
-                        rom_trimgba(Args[loopcount], int.Parse(reoffset));
-                        System.IO.FileInfo omg = new System.IO.FileInfo(Args[loopcount] + ".trimmed");
-                        int tnewsize = (int)Math.Round(omg.Length / 1024.0); // new size
-                        int tdifsize = (int)Math.Round(omg1.Length / 1024.0 - omg.Length / 1024.0); // size of the difference between then original and trimmed file
+                        rom_trimgba(Args[loopcount], rom_end_offset(Args[loopcount]));
+                        System.IO.FileInfo trimmed = new System.IO.FileInfo(Args[loopcount] + ".trimmed");
+                        int tnewsize = (int)Math.Round(trimmed.Length / 1024.0); // new size
+                        int tdifsize = (int)Math.Round(original.Length / 1024.0 - trimmed.Length / 1024.0); // size of the difference between then original and trimmed file
                         Console.WriteLine("Trimmed Size     :  " + tnewsize.ToString() + " KBs");
                         Console.WriteLine("Space Trimmed    :  " + tdifsize.ToString() + " KBs");
                         Console.WriteLine("Name of new file :  " + Args[loopcount] + ".trimmed");
@@ -62,11 +60,10 @@ static class Module1
                     // dsq
                     if (type == "DSQ")
                     {
-                        String reoffset = (rom_end_offset(Args[loopcount])).ToString();
-                        rom_trimsc(Args[loopcount], int.Parse(reoffset));
-                        System.IO.FileInfo omg = new System.IO.FileInfo(Args[loopcount] + ".trimmed");
-                        int tnewsize = (int)Math.Round(omg.Length / 1024.0); // new size
-                        int tdifsize = (int)Math.Round(omg1.Length / 1024.0 - omg.Length / 1024.0); // size of the difference between then original and trimmed file
+                        rom_trimsc(Args[loopcount], rom_end_offset(Args[loopcount]));
+                        System.IO.FileInfo trimmed = new System.IO.FileInfo(Args[loopcount] + ".trimmed");
+                        int tnewsize = (int)Math.Round(trimmed.Length / 1024.0); // new size
+                        int tdifsize = (int)Math.Round(original.Length / 1024.0 - trimmed.Length / 1024.0); // size of the difference between then original and trimmed file
                         Console.WriteLine("Trimmed Size     :  " + tnewsize.ToString() + " KBs");
                         Console.WriteLine("Space Trimmed    :  " + tdifsize.ToString() + " KBs");
                         Console.WriteLine("Name of new file :  " + Args[loopcount] + ".trimmed");
@@ -85,21 +82,21 @@ static class Module1
             }
         }
     }
-    public static object rom_end_offset(String filez)
+    public static int rom_end_offset(String path)
     {
         int offsetend = 0; // offset where the trailing filler ends
-        int filelength = (int)(Microsoft.VisualBasic.FileSystem.FileLen(filez) - 1L); // get file length in bytes
-        System.IO.BinaryReader omg = new System.IO.BinaryReader(System.IO.File.OpenRead(filez));
+        int filelength = (int)(Microsoft.VisualBasic.FileSystem.FileLen(path) - 1L); // get file length in bytes
+        System.IO.BinaryReader reader = new System.IO.BinaryReader(System.IO.File.OpenRead(path));
         byte[] filedata = new byte[filelength + 1]; // create new byte and get the file length
-        omg.Read(filedata, 0, filelength + 1); // read the file and store all bytes into the [byte] filedata
-        omg.BaseStream.Flush();
-        omg.Close();
+        reader.Read(filedata, 0, filelength + 1); // read the file and store all bytes into the [byte] filedata
+        reader.BaseStream.Flush();
+        reader.Close();
         // comienzo del codigo que busca el "fin" de la ROM por medio del offset de los datos , nops o como se llame
-        int num2 = filedata[filelength]; // se comienza por el final del archivo y se va en direccion contraria al indicio de donde pueda ser el fin del archivo
+        int filler = filedata[filelength]; // se comienza por el final del archivo y se va en direccion contraria al indicio de donde pueda ser el fin del archivo
         // recordemos que filedata[] contiene todas lso bytes leidos del archivo
         // codigo vago pero funciona, solo se borran los datos finales basura
         int i=0;
-        for (i = num2; i == num2;i=filedata[filelength])
+        for (i = filler; i == filler;i=filedata[filelength])
         {
             // se busca desde el ultimo byte hasta el ultimo dato util sea cual sea ese
             filelength--; // se le resta al largo del archivo
@@ -107,56 +104,56 @@ static class Module1
         offsetend = (((filelength / 16) + 1) * 16); // (RES+1)*RES para terminar con un offset alineado a 16 bytes
         // el offset final significa el ultimo byte util no incluido, por ejemplo , si el final tiene un offset 0x77B800 entonces
         // se debe de rellenar hasta el 0x77B800 el offset 0x77B800 no esta incluido pues el offset que buscamos significaria 0x77B7FF
-        return (offsetend);
+        return offsetend;
     }
-    public static void rom_trim(String pathz, int offsetend)
+    public static void rom_trim(String path, int offsetend)
     {
-        int intFilelength = (int)Microsoft.VisualBasic.FileSystem.FileLen(pathz); // obtenemos el largo del archivo
-        System.IO.BinaryReader trimmedrom = new System.IO.BinaryReader(System.IO.File.OpenRead(pathz)); // abrimos el archivo
-        byte[] intFileContents = new byte[intFilelength - 1 + 1]; // obtenemos el largo del archivo para crear el array
-        trimmedrom.Read(intFileContents, 0, intFilelength); // obtenemos el largo para leer los datos y guardarlos en el array
-        trimmedrom.BaseStream.Flush();
-        trimmedrom.Close(); // cerramos [System.IO.BinaryReader trimmedrom]
-        intFileContents = (byte[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(intFileContents, new byte[offsetend - 1 + 1]);
+        int fileLength = (int)Microsoft.VisualBasic.FileSystem.FileLen(path); // obtenemos el largo del archivo
+        System.IO.BinaryReader reader = new System.IO.BinaryReader(System.IO.File.OpenRead(path)); // abrimos el archivo
+        byte[] fileContents = new byte[fileLength]; // obtenemos el largo del archivo para crear el array
+        reader.Read(fileContents, 0, fileLength); // obtenemos el largo para leer los datos y guardarlos en el array
+        reader.BaseStream.Flush();
+        reader.Close(); // cerramos [System.IO.BinaryReader reader]
+        Array.Resize(ref fileContents, offsetend);
         // el anterior la guardamos con un largo igual al offset obtenido por [end_offset]
-        System.IO.BinaryWriter savedtrimmedrom = new System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz + ".trimmed"));
-        savedtrimmedrom.BaseStream.Seek(0L, System.IO.SeekOrigin.Begin); // posicionamos en el primer lugar del archivo a guardar  
-        savedtrimmedrom.Write(intFileContents); // guardamos ya trimmed , sin lo basura, todo en base a lo de [ rom_end_offset(string filez) ]
-        savedtrimmedrom.BaseStream.Flush();
-        savedtrimmedrom.Flush();
-        savedtrimmedrom.Close();
+        System.IO.BinaryWriter writer = new System.IO.BinaryWriter(System.IO.File.OpenWrite(path + ".trimmed"));
+        writer.BaseStream.Seek(0L, System.IO.SeekOrigin.Begin); // posicionamos en el primer lugar del archivo a guardar  
+        writer.Write(fileContents); // guardamos ya trimmed , sin lo basura, todo en base a lo de [ rom_end_offset(string path) ]
+        writer.BaseStream.Flush();
+        writer.Flush();
+        writer.Close();
     }
-    public static void rom_trimgba(String pathz, int offsetend)
+    public static void rom_trimgba(String path, int offsetend)
     {
-        int intFilelength = (int)Microsoft.VisualBasic.FileSystem.FileLen(pathz);
-        System.IO.BinaryReader trimmedrom = new System.IO.BinaryReader(System.IO.File.OpenRead(pathz));
-        byte[] intFileContents = new byte[intFilelength - 1 + 1];
-        trimmedrom.Read(intFileContents, 0, intFilelength);
-        trimmedrom.BaseStream.Flush();
-        trimmedrom.Close();
-        intFileContents = (byte[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(intFileContents, new byte[offsetend - 1 + 1]);
-        System.IO.BinaryWriter savedtrimmedrom = new System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz + ".trimmed"));
-        savedtrimmedrom.BaseStream.Seek(0L, System.IO.SeekOrigin.Begin);
-        savedtrimmedrom.Write(intFileContents);
-        savedtrimmedrom.BaseStream.Flush();
-        savedtrimmedrom.Flush();
-        savedtrimmedrom.Close();
+        int fileLength = (int)Microsoft.VisualBasic.FileSystem.FileLen(path);
+        System.IO.BinaryReader reader = new System.IO.BinaryReader(System.IO.File.OpenRead(path));
+        byte[] fileContents = new byte[fileLength];
+        reader.Read(fileContents, 0, fileLength);
+        reader.BaseStream.Flush();
+        reader.Close();
+        Array.Resize(ref fileContents, offsetend);
+        System.IO.BinaryWriter writer = new System.IO.BinaryWriter(System.IO.File.OpenWrite(path + ".trimmed"));
+        writer.BaseStream.Seek(0L, System.IO.SeekOrigin.Begin);
+        writer.Write(fileContents);
+        writer.BaseStream.Flush();
+        writer.Flush();
+        writer.Close();
     }
-    public static void rom_trimsc(String pathz, int offsetend)
+    public static void rom_trimsc(String path, int offsetend)
     {
-        int intFilelength = (int)Microsoft.VisualBasic.FileSystem.FileLen(pathz);
-        System.IO.BinaryReader trimmedrom = new System.IO.BinaryReader(System.IO.File.OpenRead(pathz));
-        byte[] intFileContents = new byte[intFilelength - 1 + 1];
-        trimmedrom.Read(intFileContents, 0, intFilelength);
-        trimmedrom.BaseStream.Flush();
-        trimmedrom.Close();
-        intFileContents = (byte[])Microsoft.VisualBasic.CompilerServices.Utils.CopyArray(intFileContents, new byte[offsetend - 1 + 1]);
-        System.IO.BinaryWriter savedtrimmedrom = new System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz + ".trimmed"));
-        savedtrimmedrom.BaseStream.Seek(0L, System.IO.SeekOrigin.Begin);
-        savedtrimmedrom.Write(intFileContents);
-        savedtrimmedrom.BaseStream.Flush();
-        savedtrimmedrom.Flush();
-        savedtrimmedrom.Close();
+        int fileLength = (int)Microsoft.VisualBasic.FileSystem.FileLen(path);
+        System.IO.BinaryReader reader = new System.IO.BinaryReader(System.IO.File.OpenRead(path));
+        byte[] fileContents = new byte[fileLength];
+        reader.Read(fileContents, 0, fileLength);
+        reader.BaseStream.Flush();
+        reader.Close();
+        Array.Resize(ref fileContents, offsetend);
+        System.IO.BinaryWriter writer = new System.IO.BinaryWriter(System.IO.File.OpenWrite(path + ".trimmed"));
+        writer.BaseStream.Seek(0L, System.IO.SeekOrigin.Begin);
+        writer.Write(fileContents);
+        writer.BaseStream.Flush();
+        writer.Flush();
+        writer.Close();
     }
 }
 }
