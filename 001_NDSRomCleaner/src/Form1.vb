@@ -24,12 +24,12 @@ Public Class Form1
         ' Registry key names ignore case, so "Software\NDS Rom Cleaner" and "SOFTWARE\NDS ROM
         ' Cleaner" throughout this file open the same key under HKEY_LOCAL_MACHINE. Writing there
         ' needs write access to that hive.
-        Dim esclave = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+        Dim versionKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
         ' GetValue returns Nothing for a missing value, and VB string comparison treats Nothing as
         ' "". Missing and empty values are therefore handled alike here and in every default check
         ' below.
-        Dim esloveno As String = esclave.GetValue("Version")
-        If esloveno = "2.0b" Then
+        Dim version As String = versionKey.GetValue("Version")
+        If version = "2.0b" Then
             Exit Sub
         End If
         Dim slave As RegistryKey
@@ -59,10 +59,10 @@ Public Class Form1
     ''' once.
     ''' </summary>
     Private Sub agra_shower()
-        Dim esclavo1 = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-        Dim esloveno1 As String = esclavo1.GetValue("FirstLoad")
+        Dim firstLoadKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+        Dim firstLoad As String = firstLoadKey.GetValue("FirstLoad")
 
-        If esloveno1 = "1" Then
+        If firstLoad = "1" Then
             Dim slave1 As RegistryKey
             Dim form As New langSELECT
             form.ShowDialog()
@@ -112,10 +112,10 @@ Public Class Form1
     End Sub
 
     Private Sub make_claves0()
-        Dim slave = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-        Dim sloveno As String = slave.GetValue("CurLang")
+        Dim curLangKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+        Dim curLang As String = curLangKey.GetValue("CurLang")
 
-        If sloveno = "" Then
+        If curLang = "" Then
             Dim esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
             esclavo.SetValue("CurLang", "Default.inf")
             esclavo.Close()
@@ -123,12 +123,12 @@ Public Class Form1
     End Sub
 
     Private Sub make_claves1()
-        Dim esclave = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-        Dim esloveno As String = esclave.GetValue("ExtractDir")
+        Dim extractDirKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+        Dim extractDir As String = extractDirKey.GetValue("ExtractDir")
 
         ' Writing "" over a blank value keeps it blank. A blank ExtractDir means trimmed ROMs are
         ' placed beside their source in Button1_Click.
-        If esloveno = "" Then
+        If extractDir = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS ROM Cleaner", True)
             esclavo.SetValue("ExtractDir", "")
@@ -136,10 +136,10 @@ Public Class Form1
         Else
         End If
 
-        Dim esclav As RegistryKey
-        esclav = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-        Dim esloven As String = esclav.GetValue("ShowSplash")
-        If esloven = "" Then
+        Dim showSplashKey As RegistryKey
+        showSplashKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+        Dim showSplash As String = showSplashKey.GetValue("ShowSplash")
+        If showSplash = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS ROM Cleaner", True)
             esclavo.SetValue("ShowSplash", "1")
@@ -149,8 +149,8 @@ Public Class Form1
 
         ' The value is read again through a key opened anew, so that a default written just above
         ' takes effect on this run.
-        esloven = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True).GetValue("ShowSplash")
-        If esloven = "1" Then
+        showSplash = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True).GetValue("ShowSplash")
+        If showSplash = "1" Then
             ' The main form stays hidden while the splash dialog is open, because ShowDialog
             ' blocks until it closes.
             Me.Hide()
@@ -167,10 +167,10 @@ Public Class Form1
     ''' replaced.
     ''' </summary>
     Private Sub make_claves2()
-        Dim esclave = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-        Dim esloveno As String = esclave.GetValue("Sorted")
+        Dim sortedKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+        Dim sorted As String = sortedKey.GetValue("Sorted")
 
-        If esloveno = "" Then
+        If sorted = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS ROM Cleaner", True)
             esclavo.SetValue("Sorted", "0")
@@ -178,10 +178,10 @@ Public Class Form1
         Else
         End If
 
-        Dim esclav As RegistryKey
-        esclav = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-        Dim esloven As String = esclav.GetValue("BalloonTip")
-        If esloven = "" Then
+        Dim balloonTipKey As RegistryKey
+        balloonTipKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+        Dim balloonTip As String = balloonTipKey.GetValue("BalloonTip")
+        If balloonTip = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS ROM Cleaner", True)
             esclavo.SetValue("BalloonTip", "1")
@@ -189,35 +189,35 @@ Public Class Form1
         Else
         End If
 
-        Dim escla As RegistryKey
-        escla = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-        Dim esloveno1 As String = escla.GetValue("FirstLoad")
-        If esloveno1 = "" Then
-            Dim esclav1 As RegistryKey
-            esclav1 = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
-            esclav1.SetValue("FirstLoad", "1")
-            esclav1.Close()
+        Dim firstLoadKey As RegistryKey
+        firstLoadKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+        Dim firstLoad As String = firstLoadKey.GetValue("FirstLoad")
+        If firstLoad = "" Then
+            Dim esclavo As RegistryKey
+            esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
+            esclavo.SetValue("FirstLoad", "1")
+            esclavo.Close()
         Else
         End If
 
-        Dim esclavon As RegistryKey
-        esclavon = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-        Dim esgloveno As String = esclavon.GetValue("SentTray")
-        If esgloveno = "" Then
+        Dim sentTrayKey As RegistryKey
+        sentTrayKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+        Dim sentTray As String = sentTrayKey.GetValue("SentTray")
+        If sentTray = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS ROM Cleaner", True)
             esclavo.SetValue("SentTray", "1")
             esclavo.Close()
         End If
 
-        Dim esclavor As RegistryKey
-        esclavor = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-        Dim espa As String = esclavor.GetValue("Cleans")
-        Dim esclavorl As RegistryKey
-        esclavorl = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-        Dim espail As String = esclavorl.GetValue("Space")
+        Dim cleansKey As RegistryKey
+        cleansKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+        Dim cleans As String = cleansKey.GetValue("Cleans")
+        Dim spaceKey As RegistryKey
+        spaceKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+        Dim space As String = spaceKey.GetValue("Space")
 
-        If espa = "" Then
+        If cleans = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
             esclavo.SetValue("Cleans", "0")
@@ -225,10 +225,10 @@ Public Class Form1
         Else
             ' ROMSN shows the stored clean count when there is one; otherwise it keeps the
             ' designer's "0".
-            ROMSN.Text = espa
+            ROMSN.Text = cleans
         End If
 
-        If espail = "" Then
+        If space = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
             esclavo.SetValue("Space", "0")
@@ -236,10 +236,10 @@ Public Class Form1
         Else
         End If
 
-        Dim esclavore As RegistryKey
-        esclavore = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-        Dim espai As String = esclavore.GetValue("Sufix")
-        If espai = "" Then
+        Dim sufixKey As RegistryKey
+        sufixKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+        Dim sufix As String = sufixKey.GetValue("Sufix")
+        If sufix = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
             esclavo.SetValue("Sufix", "-CLEANED-")
@@ -247,10 +247,10 @@ Public Class Form1
         Else
         End If
 
-        Dim esclavoreforma As RegistryKey
-        esclavoreforma = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-        Dim espaise As String = esclavoreforma.GetValue("Sound1Enabled")
-        If espaise = "" Then
+        Dim sound1EnabledKey As RegistryKey
+        sound1EnabledKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+        Dim sound1Enabled As String = sound1EnabledKey.GetValue("Sound1Enabled")
+        If sound1Enabled = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
             esclavo.SetValue("Sound1Enabled", "1")
@@ -258,10 +258,10 @@ Public Class Form1
         Else
         End If
 
-        Dim esclavoreformab As RegistryKey
-        esclavoreformab = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-        Dim espaiseb As String = esclavoreformab.GetValue("Sound2Enabled")
-        If espaiseb = "" Then
+        Dim sound2EnabledKey As RegistryKey
+        sound2EnabledKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+        Dim sound2Enabled As String = sound2EnabledKey.GetValue("Sound2Enabled")
+        If sound2Enabled = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
             esclavo.SetValue("Sound2Enabled", "1")
@@ -269,10 +269,10 @@ Public Class Form1
         Else
         End If
 
-        Dim esclavoreformaa As RegistryKey
-        esclavoreformaa = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-        Dim espaisea As String = esclavoreformaa.GetValue("Sound1Media")
-        If espaisea = "" Then
+        Dim sound1MediaKey As RegistryKey
+        sound1MediaKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+        Dim sound1Media As String = sound1MediaKey.GetValue("Sound1Media")
+        If sound1Media = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
             esclavo.SetValue("Sound1Media", Application.StartupPath & "\Media\EnterApp.wav")
@@ -280,10 +280,10 @@ Public Class Form1
         Else
         End If
 
-        Dim esclavoreformaab As RegistryKey
-        esclavoreformaab = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-        Dim espaiseab As String = esclavoreformaab.GetValue("Sound2Media")
-        If espaiseab = "" Then
+        Dim sound2MediaKey As RegistryKey
+        sound2MediaKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+        Dim sound2Media As String = sound2MediaKey.GetValue("Sound2Media")
+        If sound2Media = "" Then
             Dim esclavo As RegistryKey
             esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS Rom Cleaner", True)
             esclavo.SetValue("Sound2Media", Application.StartupPath & "\Media\CleanSound.wav")
@@ -357,15 +357,15 @@ Public Class Form1
         soundchecker = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
         sound1 = soundchecker.GetValue("Sound1Enabled")
         If sound1 = "1" Then
-            Dim screch As RegistryKey
-            Dim soundcher As String
-            screch = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-            soundcher = screch.GetValue("Sound1Media")
+            Dim sound1MediaKey As RegistryKey
+            Dim sound1Media As String
+            sound1MediaKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+            sound1Media = sound1MediaKey.GetValue("Sound1Media")
             ' A sound plays only when it is enabled and its file exists. A missing WAV is skipped
             ' without a message.
-            If File.Exists(soundcher) = False Then
+            If File.Exists(sound1Media) = False Then
             Else
-                Sound.PlayWaveSystem(soundcher)
+                Sound.PlayWaveSystem(sound1Media)
             End If
         Else
         End If
@@ -1026,20 +1026,20 @@ Public Class Form1
                                 ' below then shows the error and exits.
                                 File.Move(Application.StartupPath & "\TEMP\ROMN" & i & ".nds.trimmed", lol1 & "\" & Cadena.Remove(Hen, 4) & "." & prodevute)
                             End If
-                            Dim esclaveiro As RegistryKey
-                            Dim esloveniai As String
-                            esclaveiro = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-                            esloveniai = esclaveiro.GetValue("Sound2Enabled")
-                            esclaveiro.Close()
-                            If esloveniai = "1" Then
-                                Dim screch2 As RegistryKey
-                                Dim soundcher2 As String
-                                screch2 = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-                                soundcher2 = screch2.GetValue("Sound2Media")
-                                screch2.Close()
-                                If File.Exists(soundcher2) = False Then
+                            Dim sound2EnabledKey As RegistryKey
+                            Dim sound2Enabled As String
+                            sound2EnabledKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+                            sound2Enabled = sound2EnabledKey.GetValue("Sound2Enabled")
+                            sound2EnabledKey.Close()
+                            If sound2Enabled = "1" Then
+                                Dim sound2MediaKey As RegistryKey
+                                Dim sound2Media As String
+                                sound2MediaKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+                                sound2Media = sound2MediaKey.GetValue("Sound2Media")
+                                sound2MediaKey.Close()
+                                If File.Exists(sound2Media) = False Then
                                 Else
-                                    Sound.PlayWaveSystem(soundcher2)
+                                    Sound.PlayWaveSystem(sound2Media)
                                 End If
                             Else
                             End If
