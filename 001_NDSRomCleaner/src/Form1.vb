@@ -629,8 +629,8 @@ Public Class Form1
 
     Private Sub OpcionesDeLaAplicaciónToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OpcionesDeLaAplicaciónToolStripMenuItem.Click
         Try
-            Dim elegante As New mainoptions
-            elegante.ShowDialog()
+            Dim opciones As New mainoptions
+            opciones.ShowDialog()
         Catch ex As Exception
             Dim dirimag As String
             Dim loadstring As String
@@ -675,8 +675,8 @@ Public Class Form1
 
     Private Sub SobreLaAplicaciónToolStripMenuItem1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SobreLaAplicaciónToolStripMenuItem1.Click
         Try
-            Dim gracia As New about
-            gracia.ShowDialog()
+            Dim about1 As New about
+            about1.ShowDialog()
         Catch ex As Exception
             Dim dirimag As String
             Dim loadstring As String
@@ -700,8 +700,8 @@ Public Class Form1
 
     Private Sub AgradecimientosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles AgradecimientosToolStripMenuItem.Click
         Try
-            Dim elegante1 As New agradecimientos
-            elegante1.ShowDialog()
+            Dim agradecimientos1 As New agradecimientos
+            agradecimientos1.ShowDialog()
         Catch ex As Exception
             Dim dirimag As String
             Dim loadstring As String
@@ -750,11 +750,11 @@ Public Class Form1
 
     Private Sub Button2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button2.Click
         Try
-            Dim herencia As RegistryKey
+            Dim language As RegistryKey
             Dim dirimag As String
             Dim loadstring As String
-            herencia = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-            Dim current As String = herencia.GetValue("CurLang")
+            language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
@@ -810,11 +810,11 @@ Public Class Form1
 
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         Try
-            Dim herencia As RegistryKey
+            Dim language As RegistryKey
             Dim dirimag As String
             Dim loadstring As String
-            herencia = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-            Dim current As String = herencia.GetValue("CurLang")
+            language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
@@ -832,12 +832,12 @@ Public Class Form1
 
                 If ventana = MsgBoxResult.Yes Then
                     Dim i As Integer
-                    Dim tray As RegistryKey
-                    tray = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-                    Dim esconditente As String = tray.GetValue("SentTray")
+                    Dim sentTrayKey As RegistryKey
+                    sentTrayKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+                    Dim sentTray As String = sentTrayKey.GetValue("SentTray")
                     ' Only "0" asks before hiding to the tray. Any other value, including the "1"
                     ' that make_claves2 writes, hides the form without asking.
-                    If esconditente = "0" Then
+                    If sentTray = "0" Then
                         Dim esco As String = cadenas(61)
                         Dim tipo1 As MsgBoxStyle = MsgBoxStyle.YesNo Or MsgBoxStyle.Information
                         Dim lastly1 As MsgBoxResult = MsgBox(esco, tipo1, "NDS Rom Cleaner 2.0b")
@@ -870,58 +870,58 @@ Public Class Form1
                         ' MultiTrim works on a copy under TEMP named by the row index, so the
                         ' source ROM is never handed to it. Row 0 becomes TEMP\ROMN0.nds.
                         File.Copy(dgrid.Item(1, i).Value, Application.StartupPath & "\TEMP\ROMN" & i & ".nds")
-                        Dim fremio As Process = New Process
+                        Dim multitrim As Process = New Process
                         NotifyIcon1.Text = cadenas(41) & " " & i + 1 & " " & cadenas(42) & " " & dgrid.Rows.Count
                         ' The program is started by its bare name. detector has already checked at
                         ' startup that MultiTrim.exe is in the system directory.
-                        fremio.StartInfo.FileName = "MultiTrim"
+                        multitrim.StartInfo.FileName = "MultiTrim"
                         ' The path is wrapped in quotes so a startup folder containing spaces
                         ' arrives as one argument.
-                        fremio.StartInfo.Arguments = """" & Application.StartupPath & "\TEMP\ROMN" & i & ".nds" & """"
-                        fremio.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
+                        multitrim.StartInfo.Arguments = """" & Application.StartupPath & "\TEMP\ROMN" & i & ".nds" & """"
+                        multitrim.StartInfo.WindowStyle = ProcessWindowStyle.Hidden
                         ' WaitForExit blocks the UI thread until MultiTrim ends, so rows are
                         ' processed strictly one after another.
-                        fremio.Start()
-                        fremio.WaitForExit()
-                        fremio.Close()
+                        multitrim.Start()
+                        multitrim.WaitForExit()
+                        multitrim.Close()
                         ' Success is judged only by the file ROMN{i}.nds.trimmed sitting beside
                         ' the copy.
                         If File.Exists(Application.StartupPath & "\TEMP\ROMN" & i & ".nds.trimmed") Then
-                            Dim editor As RegistryKey
-                            Dim lol1 As String
-                            editor = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-                            lol1 = editor.GetValue("ExtractDir")
-                            editor.Close()
+                            Dim extractDirKey As RegistryKey
+                            Dim extractDir As String
+                            extractDirKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+                            extractDir = extractDirKey.GetValue("ExtractDir")
+                            extractDirKey.Close()
                             Dim Cadena, Caden As String
                             Dim Han, Hen As Integer
                             Caden = dgrid.Item(1, i).Value
                             Han = Caden.LastIndexOfAny("\/")
                             Cadena = Caden.Remove(0, Han + 1)
                             Hen = Cadena.LastIndexOfAny(".")
-                            Dim Cediste As RegistryKey
-                            Cediste = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-                            Dim lol2 As String
-                            lol2 = Cediste.GetValue("Cleans")
-                            Cediste.Close()
-                            If lol2 = "" And lol2 = 0 Then
-                                Dim bo As RegistryKey
-                                bo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS ROM Cleaner", True)
-                                bo.SetValue("Cleans", "1")
-                                bo.Close()
+                            Dim cleansKey As RegistryKey
+                            cleansKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+                            Dim cleans As String
+                            cleans = cleansKey.GetValue("Cleans")
+                            cleansKey.Close()
+                            If cleans = "" And cleans = 0 Then
+                                Dim esclavo As RegistryKey
+                                esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS ROM Cleaner", True)
+                                esclavo.SetValue("Cleans", "1")
+                                esclavo.Close()
                             Else
-                                Dim bo1 As RegistryKey
-                                bo1 = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS ROM Cleaner", True)
+                                Dim esclavo As RegistryKey
+                                esclavo = Registry.LocalMachine.OpenSubKey("SOFTWARE\NDS ROM Cleaner", True)
                                 ' Cleans is stored as text and converted for the addition, so "4"
                                 ' is written back as 5.
-                                bo1.SetValue("Cleans", lol2 + 1)
-                                bo1.Close()
+                                esclavo.SetValue("Cleans", cleans + 1)
+                                esclavo.Close()
                             End If
-                            Dim editor1 As RegistryKey
-                            Dim lol As String
-                            editor1 = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-                            lol = editor1.GetValue("Cleans")
-                            editor1.Close()
-                            ROMSN.Text = lol
+                            Dim updatedCleansKey As RegistryKey
+                            Dim updatedCleans As String
+                            updatedCleansKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+                            updatedCleans = updatedCleansKey.GetValue("Cleans")
+                            updatedCleansKey.Close()
+                            ROMSN.Text = updatedCleans
                             Dim original = New System.IO.FileInfo(dgrid.Item(1, i).Value)
                             Dim trimmed = New System.IO.FileInfo(Application.StartupPath & "\TEMP\ROMN" & i & ".nds.trimmed")
                             ' A megabyte here is bytes / 1024 / 1000, and the difference is
@@ -945,10 +945,10 @@ Public Class Form1
                             Dim hole1 As Integer = romspace1.LastIndexOfAny("\/")
                             Dim rom As String = romspace1.Remove(0, hole1 + 1)
                             Dim hole As Integer = rom.LastIndexOfAny(".")
-                            Dim espacior1 As RegistryKey
-                            espacior1 = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-                            Dim espais As String = espacior1.GetValue("Cleans")
-                            espacior1.Close()
+                            Dim recordCleansKey As RegistryKey
+                            recordCleansKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+                            Dim recordCleans As String = recordCleansKey.GetValue("Cleans")
+                            recordCleansKey.Close()
                             Dim occurencer As String = dgrid.Item(1, i).Value.ToString
                             Dim occurence As Integer = occurencer.LastIndexOfAny(".")
                             Dim extension As String = occurencer.Remove(0, occurence + 1).ToUpper
@@ -958,20 +958,20 @@ Public Class Form1
                             Dim b = Application.StartupPath & "\History\NDText\" & rom.Remove(hole, 4) & ".NDB"
                             ' Create empties a record left by an earlier clean of the same ROM.
                             Dim newfile As FileStream = File.Create(b)
-                            Dim getinguest As New StreamWriter(newfile, System.Text.Encoding.UTF8)
+                            Dim record As New StreamWriter(newfile, System.Text.Encoding.UTF8)
                             ' Seven fields are written in this order: name with the upper-case
                             ' extension, extension, original MB, trimmed MB, saved MB, clean count
                             ' including this ROM, and UTC time. Each field passes through SC and
                             ' ends with the ChrW(141) ChrW(352) pair, which anything reading these
                             ' files must split on.
-                            getinguest.Write(SC(rom.Remove(hole, 4) & "." & extension) & ChrW(141) & ChrW(352))
-                            getinguest.Write(SC(extension) & ChrW(141) & ChrW(352))
-                            getinguest.Write(SC(original.length / 1024 / 1000) & ChrW(141) & ChrW(352))
-                            getinguest.Write(SC(trimmed.length / 1024 / 1000) & ChrW(141) & ChrW(352))
-                            getinguest.Write(SC(original.length / 1024 / 1000 - trimmed.length / 1024 / 1000) & ChrW(141) & ChrW(352))
-                            getinguest.Write(SC(espais) & ChrW(141) & ChrW(352))
-                            getinguest.Write(SC(Date.UtcNow) & ChrW(141) & ChrW(352))
-                            getinguest.Close()
+                            record.Write(SC(rom.Remove(hole, 4) & "." & extension) & ChrW(141) & ChrW(352))
+                            record.Write(SC(extension) & ChrW(141) & ChrW(352))
+                            record.Write(SC(original.length / 1024 / 1000) & ChrW(141) & ChrW(352))
+                            record.Write(SC(trimmed.length / 1024 / 1000) & ChrW(141) & ChrW(352))
+                            record.Write(SC(original.length / 1024 / 1000 - trimmed.length / 1024 / 1000) & ChrW(141) & ChrW(352))
+                            record.Write(SC(recordCleans) & ChrW(141) & ChrW(352))
+                            record.Write(SC(Date.UtcNow) & ChrW(141) & ChrW(352))
+                            record.Close()
 
 
                             Dim deter As String = dgrid.Item(1, i).Value.ToString
@@ -995,7 +995,7 @@ Public Class Form1
                             ' failed trim it stays until delinit clears TEMP for the next row or
                             ' at the next start.
                             File.Delete(Application.StartupPath & "\TEMP\ROMN" & i & ".nds")
-                            If lol1 = "" Then
+                            If extractDir = "" Then
                                 Dim romextension As String = dgrid.Item(1, i).Value.ToString
                                 Dim devexpo As Integer = romextension.LastIndexOfAny(".")
                                 Dim prodextension As String = romextension.Remove(0, devexpo + 1).ToUpper
@@ -1016,15 +1016,15 @@ Public Class Form1
                                 cons1 = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
                                 Dim final1 As String = cons1.GetValue("Sufix")
                                 cons1.Close()
-                                If Directory.Exists(lol1) = False Then
-                                    Directory.CreateDirectory(lol1)
+                                If Directory.Exists(extractDir) = False Then
+                                    Directory.CreateDirectory(extractDir)
                                 End If
                                 ' With ExtractDir set, the output is that folder plus the file
                                 ' name minus its last four characters plus the upper-cased
                                 ' extension. "game.nds" into "D:\out" gives "D:\out\game.NDS".
                                 ' File.Move throws if that file already exists, and the Catch
                                 ' below then shows the error and exits.
-                                File.Move(Application.StartupPath & "\TEMP\ROMN" & i & ".nds.trimmed", lol1 & "\" & Cadena.Remove(Hen, 4) & "." & prodevute)
+                                File.Move(Application.StartupPath & "\TEMP\ROMN" & i & ".nds.trimmed", extractDir & "\" & Cadena.Remove(Hen, 4) & "." & prodevute)
                             End If
                             Dim sound2EnabledKey As RegistryKey
                             Dim sound2Enabled As String
@@ -1096,14 +1096,14 @@ Public Class Form1
                                 NotifyIcon1.Icon = System.Drawing.Icon.FromHandle(DirectCast(porcientos.Images(15), Bitmap).GetHicon)
                             End If
 
-                            Dim bolloFate As RegistryKey
-                            Dim bollonel As String
-                            bolloFate = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-                            bollonel = bolloFate.GetValue("BalloonTip")
-                            bolloFate.Close()
+                            Dim balloonTipKey As RegistryKey
+                            Dim balloonTip As String
+                            balloonTipKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+                            balloonTip = balloonTipKey.GetValue("BalloonTip")
+                            balloonTipKey.Close()
                             ' Balloons appear only when BalloonTip is "1". The text uses the same
                             ' rounded percent that picked the tray icon.
-                            If bollonel = "1" Then
+                            If balloonTip = "1" Then
                                 Dim dirb As String = dgrid.Item(1, i).Value
                                 Dim devb As Integer = dirb.LastIndexOfAny("\/")
                                 Dim debb As String = dirb.Remove(0, devb + 1)
@@ -1111,12 +1111,12 @@ Public Class Form1
                             Else
                             End If
                         Else
-                            Dim bolloFate As RegistryKey
-                            Dim bollonel As String
-                            bolloFate = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
-                            bollonel = bolloFate.GetValue("BalloonTip")
-                            bolloFate.Close()
-                            If bollonel = "1" Then
+                            Dim balloonTipKey As RegistryKey
+                            Dim balloonTip As String
+                            balloonTipKey = Registry.LocalMachine.OpenSubKey("Software\NDS Rom Cleaner", True)
+                            balloonTip = balloonTipKey.GetValue("BalloonTip")
+                            balloonTipKey.Close()
+                            If balloonTip = "1" Then
                                 Dim dirc As String = dgrid.Item(1, i).Value
                                 Dim devc As Integer = dirc.LastIndexOfAny("\/")
                                 Dim debc As String = dirc.Remove(0, devc + 1)
@@ -1171,11 +1171,11 @@ Public Class Form1
 
     Private Sub dgrid_DragDrop(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles dgrid.DragDrop
         Try
-            Dim herencia As RegistryKey
+            Dim language As RegistryKey
             Dim dirimag As String
             Dim loadstring As String
-            herencia = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-            Dim current As String = herencia.GetValue("CurLang")
+            language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
@@ -1245,11 +1245,11 @@ Public Class Form1
                         pbar.Maximum = dgrid.Rows.Count
                     End If
 
-                    Dim joropo As RegistryKey
-                    Dim skorpzo As String
-                    joropo = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-                    skorpzo = joropo.GetValue("Sorted")
-                    If skorpzo = "1" Then
+                    Dim sortedKey As RegistryKey
+                    Dim sorted As String
+                    sortedKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+                    sorted = sortedKey.GetValue("Sorted")
+                    If sorted = "1" Then
                         ' With Sorted = "1", the grid is sorted by path again after each dropped
                         ' file.
                         Call dgrid.Sort(dgrid.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
@@ -1304,11 +1304,11 @@ Public Class Form1
 
     Private Sub ANADIR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ANADIR.Click
         Try
-            Dim herencia As RegistryKey
+            Dim language As RegistryKey
             Dim dirimag As String
             Dim loadstring As String
-            herencia = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-            Dim current As String = herencia.GetValue("CurLang")
+            language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
@@ -1368,11 +1368,11 @@ Public Class Form1
                 Label2.Text = dgrid.Rows.Count & " " & cadenas(33)
                 pbar.Maximum = dgrid.Rows.Count
 
-                Dim jopelo As RegistryKey
-                Dim jopelos As String
-                jopelo = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-                jopelos = jopelo.GetValue("Sorted")
-                If jopelos = "1" Then
+                Dim sortedKey As RegistryKey
+                Dim sorted As String
+                sortedKey = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+                sorted = sortedKey.GetValue("Sorted")
+                If sorted = "1" Then
                     Call dgrid.Sort(dgrid.Columns(1), System.ComponentModel.ListSortDirection.Ascending)
                 Else
                 End If
@@ -1400,11 +1400,11 @@ Public Class Form1
 
     Private Sub LIMPIAR_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LIMPIAR.Click
         Try
-            Dim herencia As RegistryKey
+            Dim language As RegistryKey
             Dim dirimag As String
             Dim loadstring As String
-            herencia = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
-            Dim current As String = herencia.GetValue("CurLang")
+            language = Registry.LocalMachine.OpenSubKey("Software\NDS ROM Cleaner", True)
+            Dim current As String = language.GetValue("CurLang")
             dirimag = Application.StartupPath & "\Language\" & current
             Dim sr As StreamReader = New StreamReader(dirimag)
             loadstring = sr.ReadToEnd()
@@ -1435,11 +1435,11 @@ Public Class Form1
 
     Private Sub restore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles restore.Click
         Try
-            Dim seguro As New rellen
-            seguro.ShowDialog()
+            Dim rellen1 As New rellen
+            rellen1.ShowDialog()
             ' Disposed at once: under Mono, finalizing a closed window that showed message boxes
             ' ends the program.
-            seguro.Dispose()
+            rellen1.Dispose()
         Catch ex As Exception
             Dim dirimag As String
             Dim loadstring As String
@@ -1511,8 +1511,8 @@ Public Class Form1
 
     Private Sub ToolStripButton4_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ToolStripButton4.Click
         Try
-            Dim elegante As New mainoptions
-            elegante.ShowDialog()
+            Dim opciones As New mainoptions
+            opciones.ShowDialog()
         Catch ex As Exception
             Dim dirimag As String
             Dim loadstring As String
