@@ -78,13 +78,7 @@ Public Class agradecimientos
 
             '//////////////////////////////////////////////////////////////////
             '//////////////////////////////////////////////////////////////////
-            Dim msgstx1 As String
-            Dim msgstx2 As MsgBoxStyle
-
-
-            msgstx1 = "Error:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & lineas(52)
-            msgstx2 = MsgBoxStyle.Critical
-            Dim rston1 As MsgBoxResult = MsgBox(msgstx1, msgstx2, "NDS Rom Cleaner 2.0b")
+            MsgBox("Error:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & lineas(52), MsgBoxStyle.Critical, "NDS Rom Cleaner 2.0b")
             ' This exits the whole application, not just this window.
             Application.Exit()
         End Try
@@ -125,13 +119,7 @@ Public Class agradecimientos
 
             '//////////////////////////////////////////////////////////////////
             '//////////////////////////////////////////////////////////////////
-            Dim msgstx1 As String
-            Dim msgstx2 As MsgBoxStyle
-
-
-            msgstx1 = "Error:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & lineas(52)
-            msgstx2 = MsgBoxStyle.Critical
-            Dim rston1 As MsgBoxResult = MsgBox(msgstx1, msgstx2, "NDS Rom Cleaner 2.0b")
+            MsgBox("Error:" & vbCrLf & ex.Message & vbCrLf & vbCrLf & lineas(52), MsgBoxStyle.Critical, "NDS Rom Cleaner 2.0b")
             Application.Exit()
         End Try
     End Sub

@@ -25,12 +25,7 @@ Public Class langSELECT
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
         ' With nothing selected, SelectedItem is Nothing, which VB compares equal to "".
         If ListBox1.SelectedItem = "" Then
-            Dim pppp As MsgBoxResult
-            Dim ppp As MsgBoxStyle
-            Dim pp As String
-            pp = "Please, first select a language."
-            ppp = MsgBoxStyle.Exclamation
-            pppp = MsgBox(pp, ppp, "NDS Rom Cleaner 2.0b")
+            MsgBox("Please, first select a language.", MsgBoxStyle.Exclamation, "NDS Rom Cleaner 2.0b")
         Else
             Dim reginic As RegistryKey
             ' The key must already exist, because OpenSubKey returns Nothing otherwise. Writing
@@ -51,14 +46,9 @@ Public Class langSELECT
             Dim final As String
             final = entrada.ReadToEnd
             entrada.Close()
-            Dim poñu() As String
-            poñu = Split(final, vbCrLf)
-            Dim estringa As String
-            estringa = poñu(196)
-            Dim mensagade As MsgBoxResult
-            Dim estilo As MsgBoxStyle
-            estilo = MsgBoxStyle.Information
-            mensagade = MsgBox(estringa, estilo, "NDS Rom Cleaner 2.0b")
+            Dim lineas() As String
+            lineas = Split(final, vbCrLf)
+            MsgBox(lineas(196), MsgBoxStyle.Information, "NDS Rom Cleaner 2.0b")
             ' Closing before disposing ends ShowDialog so that Mono enables the main window again.
             Me.Close()
             Me.Dispose()
