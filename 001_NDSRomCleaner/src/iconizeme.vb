@@ -9,7 +9,7 @@ Class iconizeme
     Dim bytetiles(511) As Byte
     Public limites_arr(3) As Byte
     Public archivo As String
-    Public masmas As Integer
+    Public base_icono As Integer
     Dim transparente As New Color
     Sub limits()
         Dim graficos As FileStream
@@ -54,32 +54,32 @@ Class iconizeme
         Loop While offset <= 31
         x = 0
         y = 0
-        Dim kk As Integer
-        Dim pp As Integer
+        Dim fila As Integer
+        Dim columna As Integer
         Do
             ' Tiles are 8×8 and sit in a 4×4 grid, so tile 5 starts at row 8, column 8.
-            For kk = ((y \ 4) * 8) To ((y \ 4) * 8) + 8 - 1
-                For pp = ((y Mod 4) * 8) To ((y Mod 4) * 8) + 8 - 1
+            For fila = ((y \ 4) * 8) To ((y \ 4) * 8) + 8 - 1
+                For columna = ((y Mod 4) * 8) To ((y Mod 4) * 8) + 8 - 1
                     Dim master As Integer
                     Dim binari As String
                     Dim binari1 As String
                     master = 0
                     ' Each byte holds two pixels. Even columns take the low nibble, and odd
                     ' columns take the high nibble and then move to the next byte.
-                    If pp Mod 2 = 1 Then
+                    If columna Mod 2 = 1 Then
                         If bytetiles(x) > &H1 AndAlso x < 512 Then
                             binari = Convert.ToString(BitConverter.ToUInt16(bytetiles, x), 2).PadLeft(16, "0").Substring(8, 4)
-                            master = cintxl4(binari)
+                            master = bits_a_entero(binari)
                         End If
                         x += 1
                     Else
                         If x < 512 Then
                             binari1 = Convert.ToString(BitConverter.ToUInt16(bytetiles, x), 2).PadLeft(16, "0").Substring(12, 4)
-                            master = cintxl4(binari1)
+                            master = bits_a_entero(binari1)
                         End If
                     End If
-                    bmp.SetPixel(pp, kk, paletica(master))
-                    If pp = 4 And kk = 0 Then transparente = paletica(master)
+                    bmp.SetPixel(columna, fila, paletica(master))
+                    If columna = 4 And fila = 0 Then transparente = paletica(master)
                 Next
             Next
             y += 1
@@ -93,9 +93,9 @@ Class iconizeme
         ' The file is closed even when the offset is out of range, so it is not left locked.
         Try
             entrada = New BinaryReader(graficos)
-            masmas = BitConverter.ToInt32(limites_arr, 0)
+            base_icono = BitConverter.ToInt32(limites_arr, 0)
 
-            entrada.BaseStream.Position = masmas + &H220
+            entrada.BaseStream.Position = base_icono + &H220
             bytepaleta = entrada.ReadBytes(32)
         Finally
             graficos.Close()
@@ -107,8 +107,8 @@ Class iconizeme
         graficos = New FileStream(archivo, FileMode.Open, FileAccess.Read)
         Try
             entrada = New BinaryReader(graficos)
-            masmas = BitConverter.ToInt32(limites_arr, 0)
-            entrada.BaseStream.Position = masmas + &H20
+            base_icono = BitConverter.ToInt32(limites_arr, 0)
+            entrada.BaseStream.Position = base_icono + &H20
             ' 512 bytes make 16 tiles of 32 bytes. The extra byte lets ToUInt16 read at index 511.
             bytetiles = entrada.ReadBytes(513)
         Finally
@@ -118,7 +118,7 @@ Class iconizeme
     ''' <summary>
     ''' Parses four binary digits; for example "1010" gives 10.
     ''' </summary>
-    Function cintxl4(ByVal input As String) As Integer
+    Function bits_a_entero(ByVal input As String) As Integer
         Dim i As Integer
         Dim resultado As Integer = 0
         i = 0
