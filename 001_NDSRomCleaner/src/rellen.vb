@@ -419,7 +419,7 @@ Public Class rellen
             Dim bw1 As System.IO.BinaryWriter
             ' OpenWrite does not truncate, so offsetend must be at least the current file length.
             ' The buffer then covers every old byte, and the file ends exactly at offsetend.
-            bw1 = New System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz.ToString))
+            bw1 = New System.IO.BinaryWriter(System.IO.File.OpenWrite(pathz))
             bw1.BaseStream.Seek(0, System.IO.SeekOrigin.Begin)
             bw1.Write(data1)
             bw1.BaseStream.Flush()
